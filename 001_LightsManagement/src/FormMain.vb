@@ -775,10 +775,10 @@ Public Class FormMain
                 ' On a state request the colour command is not sent again. Only the state request
                 ' goes out.
                 If Not e.DemanderEtatUniquement Then
-                    FeuxEnvoi.AjouterFeuEnvoi(NumeroGeneriqueCommande, ControleFeuClique.CouleurFeu)
+                    FeuxEnvoi.AjouterFeuEnvoi(NumeroGeneriqueCommande, ControleFeuClique.CouleurFeu, False)
                 End If
                 If NumerosFeuxEnvoi.Count Then
-                    FeuxEnvoi.AjouterFeuEnvoi(NumerosFeuxEnvoi.ToArray, EnumCouleurFeu.DemanderEtat)
+                    FeuxEnvoi.AjouterFeuEnvoi(NumerosFeuxEnvoi.ToArray, EnumCouleurFeu.DemandeEtat, False)
                 End If
 
             ElseIf NumerosFeuxEnvoi.Count Then
@@ -786,7 +786,7 @@ Public Class FormMain
                 If Not e.DemanderEtatUniquement Then
                     FeuxEnvoi.AjouterFeuEnvoi(NumerosFeuxEnvoi.ToArray, ControleFeuClique.CouleurFeu, True)
                 Else
-                    FeuxEnvoi.AjouterFeuEnvoi(NumerosFeuxEnvoi.ToArray, EnumCouleurFeu.DemanderEtat)
+                    FeuxEnvoi.AjouterFeuEnvoi(NumerosFeuxEnvoi.ToArray, EnumCouleurFeu.DemandeEtat, False)
                 End If
 
             End If

@@ -79,7 +79,7 @@ Public Class Parametres
     Public Shared Function Lire() As Parametres
         Dim Parametres As Parametres
 
-        Parametres = CType(SerialiserXml.Lire(Path.Combine(Fichier.ObtenirRepertoireData(), FICHIER), GetType(Parametres)), Parametres)
+        Parametres = CType(SerialiserXml.Lire(Path.Combine(Chronelec.Fonctions.Fichier.ObtenirRepertoireData(), FICHIER), GetType(Parametres)), Parametres)
         ' When nothing is read, the defaults set by the constructor are used.
         If Parametres Is Nothing Then
             Parametres = New Parametres
@@ -104,7 +104,7 @@ Public Class Parametres
     Public Shared Sub Ecrire(Parametres As Parametres)
         ' This is the same path Lire reads, so the saved settings are the ones loaded at the next
         ' start.
-        SerialiserXml.Ecrire(Path.Combine(Fichier.ObtenirRepertoireData(), FICHIER), Parametres)
+        SerialiserXml.Ecrire(Path.Combine(Chronelec.Fonctions.Fichier.ObtenirRepertoireData(), FICHIER), Parametres)
     End Sub
     '-------------------------------------------------------------------------------------------------------------------------
 End Class
