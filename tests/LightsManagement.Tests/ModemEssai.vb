@@ -9,11 +9,12 @@ Imports System.Reflection
 ''' </summary>
 Public Class ModemEssai
     Implements IDisposable
-    Private ReadOnly _Udp As New UdpClient(New IPEndPoint(IPAddress.Loopback, 10000))
+    Private ReadOnly _Udp As UdpClient
     Public ReadOnly Trames As New ConcurrentQueue(Of Byte())
     Public ReadOnly Couleurs(255) As Byte
 
-    Public Sub New(Acquitter As Boolean)
+    Public Sub New(Acquitter As Boolean, Optional Port As Integer = 10000)
+        _Udp = New UdpClient(New IPEndPoint(IPAddress.Loopback, Port))
         Dim Lecture As New Threading.Thread(Sub()
                                                 Try
                                                     Do

@@ -166,4 +166,30 @@ Public Class RadioTests
                          End Using
                      End Sub)
     End Sub
+    <Fact>
+    Public Sub L13_LeDialogueDuModemRouvreLeLienSurOKEtLeLaisseFermeSurAnnuler()
+        SurInterface(Sub()
+                         Using Modem As New ModemEssai(True), Autre As New ModemEssai(True, 10002)
+                             Dim F As FormMain = DemarrerAvec({Piste(3)})
+                             Repondre(Sub(Dialogue) CType(Dialogue, FormModemRadio).btAnnuler.PerformClick())
+                             F.tsmiModemRadio.PerformClick()
+                             ModemEssai.Cliquer(F.ControlesFeux(0).pbFeuVert)
+                             Pomper(500)
+                             Assert.Empty(Modem.Trames)
+                             Repondre(Sub(Dialogue)
+                                          With CType(Dialogue, FormModemRadio)
+                                              Assert.True(.rbUtilserReseau.Checked)
+                                              Assert.Equal("127 . 000 . 000 . 001", .ipAdresseDistante.Text)
+                                              .numPortDistant.Value = 10002
+                                              .btOK.PerformClick()
+                                          End With
+                                      End Sub)
+                             F.tsmiModemRadio.PerformClick()
+                             Assert.Equal(10002, F.Parametres.ModemRadio.PortDistant)
+                             ModemEssai.Cliquer(F.ControlesFeux(0).pbFeuVert)
+                             Assert.True(Attendre(Function() Autre.Trames.Count = 2))
+                             Assert.Empty(Modem.Trames)
+                         End Using
+                     End Sub)
+    End Sub
 End Class
