@@ -77,13 +77,21 @@ Namespace Chronelec.Connexion
 
     ''' <summary>
     ''' A serial port that reads and writes the port's device file on a thread of its own, since
-    ''' Mono's SerialPort cannot open a pseudo-terminal and never raises DataReceived.
+    ''' Mono's SerialPort cannot open a pseudo-terminal and never raises DataReceived. A blocked
+    ''' read cannot be stopped, so each device keeps one reader for the process, and closing only
+    ''' detaches the port from it.
     ''' </summary>
     Public Class SerialPort
         Inherits IO.Ports.SerialPort
         Public Event DonneesRecues(sender As Object, e As EventArgs)
-        Private _Flux As FileStream
-        Private _Buffer As New List(Of Byte)
+        Private Shared ReadOnly _Lecteurs As New Dictionary(Of String, Lecteur)
+        Private _Lecteur As Lecteur
+        Private ReadOnly _Buffer As New List(Of Byte)
+
+        Private Class Lecteur
+            Public Flux As FileStream
+            Public Port As SerialPort
+        End Class
 
         Public Shared Function PortsDisponibles(Trier As Boolean) As String()
             Dim Ports() As String = IO.Ports.SerialPort.GetPortNames
@@ -97,20 +105,28 @@ Namespace Chronelec.Connexion
             Parity = Parite
             DataBits = Bits
             StopBits = Arret
-            If Not File.Exists(Port) Then Throw New IOException(Port & " : port not found")
-            _Flux = New FileStream(Port, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
-            Dim Lecture As New Thread(AddressOf Lire) With {.IsBackground = True}
-            Lecture.Start(_Flux)
+            SyncLock _Lecteurs
+                If Not _Lecteurs.TryGetValue(Port, _Lecteur) Then
+                    If Not File.Exists(Port) Then Throw New IOException(Port & " : port not found")
+                    _Lecteur = New Lecteur With {.Flux = New FileStream(Port, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)}
+                    _Lecteurs(Port) = _Lecteur
+                    Dim Lecture As New Thread(AddressOf Lire) With {.IsBackground = True}
+                    Lecture.Start(Port)
+                End If
+                _Lecteur.Port = Me
+            End SyncLock
         End Sub
 
         Public Sub FermerConnexion()
-            If _Flux IsNot Nothing Then _Flux.Dispose()
-            _Flux = Nothing
+            SyncLock _Lecteurs
+                If _Lecteur IsNot Nothing AndAlso _Lecteur.Port Is Me Then _Lecteur.Port = Nothing
+                _Lecteur = Nothing
+            End SyncLock
         End Sub
 
         Public Sub EnvoyerDonnees(Octets() As Byte)
-            _Flux.Write(Octets, 0, Octets.Length)
-            _Flux.Flush()
+            _Lecteur.Flux.Write(Octets, 0, Octets.Length)
+            _Lecteur.Flux.Flush()
         End Sub
 
         Public Function ObtenirBuffer() As Byte()
@@ -125,22 +141,41 @@ Namespace Chronelec.Connexion
             End SyncLock
         End Sub
 
-        Private Sub Lire(Etat As Object)
-            Dim Flux As FileStream = CType(Etat, FileStream)
+        ''' <summary>Hands the bytes read to the port attached; ends when the device goes away.</summary>
+        Private Shared Sub Lire(Etat As Object)
+            Dim Port As String = CStr(Etat)
+            Dim Lecteur As Lecteur
+            SyncLock _Lecteurs
+                Lecteur = _Lecteurs(Port)
+            End SyncLock
             Dim Octets(255) As Byte
             Do
                 Dim Nombre As Integer
                 Try
-                    Nombre = Flux.Read(Octets, 0, Octets.Length)
+                    Nombre = Lecteur.Flux.Read(Octets, 0, Octets.Length)
                 Catch ex As Exception
-                    Exit Do
+                    Nombre = 0
                 End Try
-                If Nombre <= 0 Then Exit Do
-                SyncLock _Buffer
-                    _Buffer.AddRange(Octets.Take(Nombre))
+                Dim Destinataire As SerialPort
+                SyncLock _Lecteurs
+                    If Nombre <= 0 Then
+                        _Lecteurs.Remove(Port)
+                        Lecteur.Flux.Dispose()
+                        Exit Do
+                    End If
+                    Destinataire = Lecteur.Port
                 End SyncLock
-                RaiseEvent DonneesRecues(Me, EventArgs.Empty)
+                If Destinataire IsNot Nothing Then
+                    SyncLock Destinataire._Buffer
+                        Destinataire._Buffer.AddRange(Octets.Take(Nombre))
+                    End SyncLock
+                    Destinataire.Signaler()
+                End If
             Loop
+        End Sub
+
+        Private Sub Signaler()
+            RaiseEvent DonneesRecues(Me, EventArgs.Empty)
         End Sub
     End Class
 

@@ -660,6 +660,7 @@ Public Class Panneau
                 End If
             Next
             _Images.Clear()
+            Dessiner()
             _Timer.Start()
         End SyncLock
     End Sub
@@ -812,7 +813,7 @@ Public Class Panneau
                     If DebutOctet >= 0 Then
                         If Octets(DebutOctet) = DEBUT_TRAME_TAG_HEUER Then
                             If Mode = 5 Then
-                                If Octets(2) = 49 Then
+                                If Octets(DebutOctet + 2) = 49 Then
                                     ' Takes six characters from offset 8 of the frame, with
                                     ' spaces turned into zeros.
                                     Texte = CType(Me._SerialPort, SerialPort).Encoding.GetString(Octets, DebutOctet + 8, 6).Replace(" "c, "0"c)
@@ -831,7 +832,7 @@ Public Class Panneau
                                     PanneauEnCoursAffichage = True
                                 End If
                             Else 'HL980
-                                If Octets(1) = 49 Then
+                                If Octets(DebutOctet + 1) = 49 Then
                                     _Texte = CType(Me._SerialPort, SerialPort).Encoding.GetString(Octets, DebutOctet + 3, 8)
                                     PanneauEnCoursAffichage = True
                                 End If

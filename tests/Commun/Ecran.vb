@@ -10,6 +10,7 @@ Imports System.Threading
 Public Module Ecran
     Private ReadOnly _Travaux As New BlockingCollection(Of Action)
     Private _Fil As Thread
+    Private ReadOnly _Reponses As New List(Of Windows.Forms.Timer)
 
     Public Sub SurInterface(Travail As Action)
         If _Fil Is Nothing Then
@@ -31,7 +32,7 @@ Public Module Ecran
                              End Try
                              Fini.Set()
                          End Sub)
-            Fini.Wait()
+            If Not Fini.Wait(120000) Then Throw New TimeoutException("The window did not answer in two minutes.")
         End Using
         If Erreur IsNot Nothing Then Erreur.Throw()
     End Sub
@@ -51,13 +52,17 @@ Public Module Ecran
         Attendre(Function() False, Delai)
     End Sub
 
-    ''' <summary>Hands the next modal window that opens to Reponse.</summary>
+    ''' <summary>Hands the next modal window that opens to Reponse, once it has settled for a quarter of a second.</summary>
     Public Sub Repondre(Reponse As Action(Of Form))
-        Dim Ouvertes As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList
+        Dim Ouvertes As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(F) F.Visible).ToList
         Dim Minuterie As New Windows.Forms.Timer With {.Interval = 50}
+        Dim Vue As Integer = 0
+        _Reponses.Add(Minuterie)
         AddHandler Minuterie.Tick, Sub()
                                        For Each F As Form In Application.OpenForms
-                                           If Not Ouvertes.Contains(F) AndAlso F.Visible AndAlso F.Modal Then
+                                           If Not Ouvertes.Contains(F) AndAlso F.Modal AndAlso F.Visible Then
+                                               Vue += 1
+                                               If Vue < 5 Then Return
                                                Minuterie.Stop()
                                                Minuterie.Dispose()
                                                Reponse(F)
@@ -66,6 +71,14 @@ Public Module Ecran
                                        Next
                                    End Sub
         Minuterie.Start()
+    End Sub
+
+    ''' <summary>Drops the answers that no window took.</summary>
+    Public Sub AnnulerReponses()
+        For Each Minuterie As Windows.Forms.Timer In _Reponses
+            Minuterie.Dispose()
+        Next
+        _Reponses.Clear()
     End Sub
 
     ''' <summary>Every control of a window, its children included.</summary>

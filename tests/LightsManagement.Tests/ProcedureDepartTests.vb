@@ -5,7 +5,7 @@ Public Class ProcedureDepartTests
     Inherits Programme
 
     Private Shared Function Ouvrir(Nombre As Integer, Optional ModeLecture As Boolean = False) As FormProcedureDepart
-        Dim P As New Parametres With {.NombreFeuxDepart = Nombre, .TempoMinFeuxDepart = 0.1, .TempoMaxFeuxDepart = 0.3}
+        Dim P As New Parametres With {.NombreFeuxDepart = Nombre, .TempoMinFeuxDepart = 1, .TempoMaxFeuxDepart = 1.5}
         P.ModemRadio.ModeLecture = ModeLecture
         For i As Byte = 1 To 15
             P.NumeroFeuxDepart.Add(CByte(30 + i))
@@ -42,8 +42,8 @@ Public Class ProcedureDepartTests
                              Assert.True(Attendre(Function() Allumes(Modem).SequenceEqual({1, 2}), 2500))
                              Assert.Equal({1, 2}, Rouges(Procedure))
                              Assert.True(Attendre(Function() Allumes(Modem).Length = 5, 5000))
-                             Assert.InRange(Procedure.Timer1.Interval, 100, 300)
-                             Assert.True(Attendre(Function() Allumes(Modem).Length = 0 AndAlso Rouges(Procedure).Length = 0, 2000))
+                             Assert.InRange(Procedure.Timer1.Interval, 1000, 1500)
+                             Assert.True(Attendre(Function() Allumes(Modem).Length = 0 AndAlso Rouges(Procedure).Length = 0, 3000))
                              Assert.Equal("Start", Procedure.btDemarrer.Text)
                          End Using
                      End Sub)

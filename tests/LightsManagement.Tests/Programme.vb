@@ -28,6 +28,7 @@ Public MustInherit Class Programme
 
     ''' <summary>Closes the main window as its user does, then every window left open.</summary>
     Protected Shared Sub Fermer()
+        AnnulerReponses()
         If _Ouverte IsNot Nothing AndAlso Not _Ouverte.IsDisposed Then _Ouverte.Close()
         _Ouverte = Nothing
         For Each Restante As Form In Application.OpenForms.Cast(Of Form).ToList
