@@ -139,7 +139,7 @@ Public Class FormMain
             End If
         End If
         If Not e.Cancel Then
-            FormTV.Close()
+            For i As Integer = 0 To NOMBRE_ECRAN - 1 : FermerEcranTV(i) : Next
             EcrireParametres()
         End If
     End Sub
@@ -271,14 +271,14 @@ Public Class FormMain
         lblSelectionnerImage.Text = My.Resources.lang.SelectionnerImage + " :"
 
         ListeElement.Clear()
-        ListeElement.Add(New BoxItem.IntItem(ImageDuree.ImageEnum.DrapeauVert, My.Resources.lang.DrapeauVert))
-        ListeElement.Add(New BoxItem.IntItem(ImageDuree.ImageEnum.DrapeauJaune, My.Resources.lang.DrapeauJaune))
-        ListeElement.Add(New BoxItem.IntItem(ImageDuree.ImageEnum.SafetyCar, My.Resources.lang.SafetyCar))
-        ListeElement.Add(New BoxItem.IntItem(ImageDuree.ImageEnum.SlowZone, My.Resources.lang.SlowZone))
-        ListeElement.Add(New BoxItem.IntItem(ImageDuree.ImageEnum.DrapeauRouge, My.Resources.lang.DrapeauRouge))
-        ListeElement.Add(New BoxItem.IntItem(ImageDuree.ImageEnum.DrapeauDamier, My.Resources.lang.DrapeauDamier))
-        ListeElement.Add(New BoxItem.IntItem(ImageDuree.ImageEnum.StopCourse, My.Resources.lang.StopCourse))
-        ListeElement.Add(New BoxItem.IntItem(ImageDuree.ImageEnum.ImageAccueil, My.Resources.lang.ImageAccueil))
+        ListeElement.Add(New BoxItem.IntItem(ImagesDurees.EnumImageDuree.DrapeauVert, My.Resources.lang.DrapeauVert))
+        ListeElement.Add(New BoxItem.IntItem(ImagesDurees.EnumImageDuree.DrapeauJaune, My.Resources.lang.DrapeauJaune))
+        ListeElement.Add(New BoxItem.IntItem(ImagesDurees.EnumImageDuree.SafetyCar, My.Resources.lang.SafetyCar))
+        ListeElement.Add(New BoxItem.IntItem(ImagesDurees.EnumImageDuree.SlowZone, My.Resources.lang.SlowZone))
+        ListeElement.Add(New BoxItem.IntItem(ImagesDurees.EnumImageDuree.DrapeauRouge, My.Resources.lang.DrapeauRouge))
+        ListeElement.Add(New BoxItem.IntItem(ImagesDurees.EnumImageDuree.DrapeauDamier, My.Resources.lang.DrapeauDamier))
+        ListeElement.Add(New BoxItem.IntItem(ImagesDurees.EnumImageDuree.StopCourse, My.Resources.lang.StopCourse))
+        ListeElement.Add(New BoxItem.IntItem(ImagesDurees.EnumImageDuree.ImageAccueil, My.Resources.lang.ImageAccueil))
 
         ' Setting DataSource fires SelectedValueChanged. With the handler attached, that would
         ' store the text box into the current image slot and move _ImageSelectionner while the
@@ -488,6 +488,6 @@ Public Class FormMain
 #End Region
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        FormTV.SerialiserGrille()
+        Array.Find(_frmTV, Function(Ecran) Ecran IsNot Nothing)?.SerialiserGrille()
     End Sub
 End Class
