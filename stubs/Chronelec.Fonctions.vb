@@ -38,24 +38,25 @@ Namespace Chronelec.Fonctions
     End Class
 
     Public Class Langue
-        ''' <summary>The neutral language, English, then each culture folder of satellite resources beside the program.</summary>
+        ''' <summary>The neutral language, English, then each culture folder of the calling program's satellite resources.</summary>
+        <Runtime.CompilerServices.MethodImpl(Runtime.CompilerServices.MethodImplOptions.NoInlining)>
         Public Shared Function ObtenirLangues() As String()
-            Dim Langues As New List(Of String) From {"en"}
-            For Each Dossier As String In Directory.GetDirectories(AppDomain.CurrentDomain.BaseDirectory)
-                Dim Nom As String = Path.GetFileName(Dossier)
-                If Nom <> "en" AndAlso Directory.GetFiles(Dossier, "*.resources.dll").Length > 0 Then
-                    Try
-                        Langues.Add(CultureInfo.GetCultureInfo(Nom).Name)
-                    Catch ex As CultureNotFoundException
-                    End Try
-                End If
-            Next
-            Return Langues.ToArray()
+            Return Langues(Reflection.Assembly.GetCallingAssembly())
         End Function
 
         ''' <summary>The names of ObtenirLangues, in the same order, each in its own language.</summary>
+        <Runtime.CompilerServices.MethodImpl(Runtime.CompilerServices.MethodImplOptions.NoInlining)>
         Public Shared Function ObtenirNomLangues() As String()
-            Return ObtenirLangues().Select(Function(Code) CultureInfo.GetCultureInfo(Code).TextInfo.ToTitleCase(CultureInfo.GetCultureInfo(Code).NativeName)).ToArray()
+            Return Langues(Reflection.Assembly.GetCallingAssembly()).Select(Function(Code) CultureInfo.GetCultureInfo(Code).TextInfo.ToTitleCase(CultureInfo.GetCultureInfo(Code).NativeName)).ToArray()
+        End Function
+
+        Private Shared Function Langues(Programme As Reflection.Assembly) As String()
+            Dim Resultat As New List(Of String) From {"en"}
+            Dim Satellite As String = Programme.GetName().Name & ".resources.dll"
+            For Each Dossier As String In Directory.GetDirectories(Path.GetDirectoryName(Programme.Location))
+                If File.Exists(Path.Combine(Dossier, Satellite)) Then Resultat.Add(Path.GetFileName(Dossier))
+            Next
+            Return Resultat.ToArray()
         End Function
     End Class
 

@@ -240,6 +240,7 @@ End Class
     ''' <summary>
     ''' Values are powers of two, so several can be combined with Or in Flag and tested with And.
     ''' </summary>
+    <Xml.Serialization.XmlType("EnumFlagPassage")>
     Public Enum EnumFlag
         DrapeauVert = 1
         DrapeauJaune = 2
@@ -256,6 +257,10 @@ End Class
         PassageSafetyCar = 4096
     End Enum
     Public Flag As EnumFlag
+
+    ''' <summary>XmlSerializer builds a passing with this one.</summary>
+    Public Sub New()
+    End Sub
 
     Public Sub New(ByVal NbColonne As Integer)
         ' Texte gets NbColonne slots, indexed 0 to NbColonne - 1; with 0 it is an empty array.
