@@ -565,7 +565,6 @@ Partial Class FormMain
         Me.Button1.TabIndex = 165
         Me.Button1.Text = "Button1"
         Me.Button1.UseVisualStyleBackColor = True
-        Me.Button1.Visible = False
         '
         'FormMain
         '
