@@ -25,4 +25,24 @@ Public Class DemarrageTests
                          Assert.True(F.ControlesFeux.All(Function(C) F.Controls.Contains(C) AndAlso C.Visible))
                      End Sub)
     End Sub
+
+    <Fact>
+    Public Sub L1_UnLienRadioQuiNeSOuvrePasEstSignaleSansArreterLeDemarrage()
+        SurInterface(Sub()
+                         Dim P As New Parametres
+                         P.ModemRadio.UtiliserPortCom = True
+                         P.ModemRadio.PortCom = "/dev/ttyUSB97"
+                         Parametres.Ecrire(P)
+                         Dim Titre As String = Nothing
+                         Repondre(Sub(Message)
+                                      Titre = Message.Text
+                                      Message.DialogResult = DialogResult.OK
+                                  End Sub)
+                         Dim F As FormMain = Demarrer()
+                         Assert.Equal("Error", Titre)
+                         Assert.True(F.Visible)
+                         F.tsmiAjouterFeuPiste.PerformClick()
+                         Assert.Single(F.ControlesFeux)
+                     End Sub)
+    End Sub
 End Class
