@@ -251,4 +251,59 @@ Public Class PanneauTests
         Saisie.Text = Fichier
         Controles(Dialogue).OfType(Of Button).First(Function(B) B.Text.Replace("&", "") = "Open").PerformClick()
     End Sub
+
+    ''' <summary>How many separate red runs the panel shows along line Y.</summary>
+    Private Shared Function FeuxRouges(P As Panneau, Y As Integer) As Integer
+        Using Image As Bitmap = P.ImageGraphic
+            Dim Runs As Integer = 0, Avant As Boolean = False
+            For X As Integer = 0 To Image.Width - 1
+                Dim Rouge As Boolean = Image.GetPixel(X, Y).ToArgb = Color.Red.ToArgb
+                If Rouge AndAlso Not Avant Then Runs += 1
+                Avant = Rouge
+            Next
+            Return Runs
+        End Using
+    End Function
+
+    <Theory>
+    <InlineData(5, New Integer() {25}, New Integer() {5})>
+    <InlineData(10, New Integer() {15, 41}, New Integer() {5, 5})>
+    <InlineData(15, New Integer() {11, 29, 47}, New Integer() {0, 5, 5})>
+    Public Sub LaProcedureDeDepartSurLePanneauSelonLeNombreDeFeux(Nombre As Integer, Lignes As Integer(), Attendus As Integer())
+        SurInterface(Sub()
+                         Dim Reglages As New Parametres With {.NombreFeuxDepart = Nombre}
+                         Reglages.Panneau.AfficherProcedureDepart = True
+                         Parametres.Ecrire(Reglages)
+                         Dim F As FormMain = Demarrer()
+                         F.tsmiProcedureDepart.PerformClick()
+                         Dim Procedure As FormProcedureDepart = F.frmProcedureDepart
+                         Procedure.btDemarrer.PerformClick()
+                         Procedure.Timer1.Stop()
+                         Assert.Equal(1, FeuxRouges(F.Panneau, Lignes.Last))
+                         For Colonne As Integer = 2 To 5
+                             GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Procedure.Timer1, {EventArgs.Empty})
+                         Next
+                         Assert.Equal(Attendus, Lignes.Select(Function(Y) FeuxRouges(F.Panneau, Y)))
+                         Procedure.btEteindre.PerformClick()
+                         Assert.All(Lignes, Sub(Y) Assert.Equal(0, FeuxRouges(F.Panneau, Y)))
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LeMessageDefilantRevientAuDebutUneFoisSorti()
+        SurInterface(Sub()
+                         Dim P As Panneau = Demarrer().Panneau
+                         P.EmplacementMessages = New Rectangle(0, 0, 40, 20)
+                         P.AfficherMessage(New Panneau.Message With {.Texte = "Hi", .Defilant = True})
+                         Dim Champ As FieldInfo = GetType(Panneau).GetField("_CoordonneesMessage", BindingFlags.NonPublic Or BindingFlags.Instance)
+                         Dim Positions As New List(Of Integer)
+                         Attendre(Function()
+                                      Positions.Add(CType(Champ.GetValue(P), Point).X)
+                                      Return Positions.Count > 2 AndAlso Positions.Last > Positions(Positions.Count - 2)
+                                  End Function, 3000)
+                         Assert.Equal(40, Positions.Max)
+                         Assert.True(Positions.Min < 0)
+                         Assert.Equal(40, Positions.Last)
+                     End Sub)
+    End Sub
 End Class
