@@ -243,6 +243,9 @@ Public Class FormMain
         RemoveHandler chkActiverEcran.CheckedChanged, AddressOf RafraichirItemEcran
         RemoveHandler cbNumeroCanal.SelectedValueChanged, AddressOf RafraichirItemEcran
 
+        ' Clearing the selection saves the screen shown and sets _IndexEcran to -1, as Clear does on
+        ' .NET; Mono's Clear raises no SelectedIndexChanged.
+        lbEcran.SelectedIndex = -1
         lbEcran.Items.Clear()
         For i = 0 To NOMBRE_ECRAN - 1
             lbEcran.Items.Add(CreerItemEcran(i))

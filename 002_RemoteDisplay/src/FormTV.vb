@@ -21,6 +21,8 @@ Public Class FormTV
     Private _Grille As GrilleTv
     Private _Client As TcpClient
     Private _CanalConnecte As Integer
+    Private _Adresse As String
+    Private _Port As Integer
     Private _Connecte As Boolean
     Private _Lecture As Thread
     Private _Drapeau As GrilleTv.EnumDrapeauCourse = GrilleTv.EnumDrapeauCourse.Aucun
@@ -41,14 +43,25 @@ Public Class FormTV
         Bounds = New Rectangle(Zone.Left + Marges.Left, Zone.Top + Marges.Top, Zone.Width - Marges.Horizontal, Zone.Height - Marges.Vertical)
     End Sub
 
-    ''' <summary>Opens the connection when it is not open, or is open on another channel, and shows its state.</summary>
+    ''' <summary>
+    ''' Takes the address and port of the settings here, on the UI thread; opens the connection
+    ''' when it is not open, or is open to another address, port or channel, and shows its state.
+    ''' On another channel the grid held is dropped, so the welcome view shows until its grid comes.
+    ''' </summary>
     Public Sub EtatConnexion()
-        If _Lecture Is Nothing Then
-            _Lecture = New Thread(AddressOf Lire) With {.IsBackground = True}
-            _Lecture.Start()
-        ElseIf _Connecte AndAlso _CanalConnecte <> NumeroCanal Then
-            _Client.Close()
-        End If
+        With My.Forms.FormMain.MesParametres
+            Dim Autre As Boolean = .AdresseIP <> _Adresse OrElse .Port <> _Port OrElse _CanalConnecte <> NumeroCanal
+            _Adresse = .AdresseIP
+            _Port = .Port
+            If _CanalConnecte <> NumeroCanal Then _Grille = Nothing
+            If _Lecture Is Nothing Then
+                _Lecture = New Thread(AddressOf Lire) With {.IsBackground = True}
+                _Lecture.Start()
+            ElseIf _Connecte AndAlso Autre Then
+                _Client.Close()
+            End If
+        End With
+        Invalidate()
         AfficherEtat()
     End Sub
 
@@ -68,9 +81,7 @@ Public Class FormTV
         Dim Serialiseur As New XmlSerializer(GetType(GrilleTv))
         Do Until IsDisposed
             Try
-                With My.Forms.FormMain.MesParametres
-                    _Client = New TcpClient(.AdresseIP, .Port)
-                End With
+                _Client = New TcpClient(_Adresse, _Port)
                 _CanalConnecte = NumeroCanal
                 Dim Flux As NetworkStream = _Client.GetStream()
                 Dim Canal() As Byte = System.Text.Encoding.ASCII.GetBytes(_CanalConnecte & vbLf)
@@ -207,7 +218,9 @@ Public Class FormTV
                 Cellule(G, If(Donnee.Flag = DonneeGrille.EnumFlag.Aucun, Element, ElementDuFlag(Donnee.Flag)), Donnee.Texte, New Rectangle(Gauches(C), Hauteur * (Ligne + 2), Gauches(C + 1) - Gauches(C), Hauteur), Colonnes(C).Alignement)
             Next
         Next
-        Cellule(G, ElementsGrille.EnumElementsGrille.PanneauBas, _Grille.Messages, New Rectangle(0, Hauteur * (_Grille.NombreLignes + 2), Largeur, ClientSize.Height - Hauteur * (_Grille.NombreLignes + 2)), ColonneGrille.EnumAlignement.Centre)
+        Dim Bas As New Rectangle(0, Hauteur * (_Grille.NombreLignes + 2), Largeur, ClientSize.Height - Hauteur * (_Grille.NombreLignes + 2))
+        Cellule(G, ElementsGrille.EnumElementsGrille.PanneauBas, "", Bas, ColonneGrille.EnumAlignement.Centre)
+        Cellule(G, ElementsGrille.EnumElementsGrille.MessagesHistorique, _Grille.Messages, Bas, ColonneGrille.EnumAlignement.Centre)
     End Sub
 
     ''' <summary>The element whose colours a cell takes for its category or marker.</summary>

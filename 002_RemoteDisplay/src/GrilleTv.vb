@@ -12,7 +12,16 @@
 
     Public MesElementsGrille As New ElementsGrille
 
-    Public HeureJour As TimeSpan = TimeSpan.Zero
+    <Xml.Serialization.XmlIgnore> Public HeureJour As TimeSpan = TimeSpan.Zero
+    ''' <summary>HeureJour as XmlSerializer carries it, hh:mm:ss; it writes a TimeSpan as an empty element.</summary>
+    <Xml.Serialization.XmlElement("HeureJour")> Public Property HeureJourXml As String
+        Get
+            Return HeureJour.ToString("c")
+        End Get
+        Set(Valeur As String)
+            HeureJour = TimeSpan.Parse(Valeur, Globalization.CultureInfo.InvariantCulture)
+        End Set
+    End Property
     Public NomCourse As String = ""
     Public TempsCourse As Integer = 0
     Public TempsCourseRestant As Integer = 0

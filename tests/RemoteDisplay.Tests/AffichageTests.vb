@@ -68,7 +68,26 @@ Public Class AffichageTests
                          Assert.True(Attendre(Function() Serveur.Connecte AndAlso F.tsslConnexionReseauValeur.Text = "Connected", 6000))
                          Serveur.Envoyer(ServeurEssai.Document(Grille("Race B")))
                          Assert.True(Attendre(Function() Affichee(Ecran).NomCourse = "Race B"))
+                         F.cbNumeroCanal.SelectedValue = 5
+                         F.btAppliquer.PerformClick()
+                         Assert.Null(Affichee(Ecran))
+                         Assert.True(Attendre(Function() Serveur.Canal = "5"))
                          Serveur.Dispose()
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub R7_UnEcranOuvertSuitLeChangementDAdresse()
+        SurInterface(Sub()
+                         Using Serveur As New ServeurEssai
+                             Ouvrir(Sub(P) P.AdresseIP = "127.0.0.2")
+                             Pomper(500)
+                             Assert.False(Serveur.Connecte)
+                             Dim F As FormMain = Global.RemoteDisplay.My.MyProject.Forms.FormMain
+                             F.cipAdresseIp.Value = Net.IPAddress.Loopback
+                             F.btAppliquer.PerformClick()
+                             Assert.True(Attendre(Function() Serveur.Connecte AndAlso F.tsslConnexionReseauValeur.Text = "Connected", 6000))
+                         End Using
                      End Sub)
     End Sub
 
@@ -78,13 +97,16 @@ Public Class AffichageTests
                          Using Serveur As New ServeurEssai
                              Dim Ecran As FormTV = Ouvrir()
                              Assert.True(Attendre(Function() Serveur.Connecte))
-                             Serveur.Envoyer(ServeurEssai.Document(Grille("Race C")))
+                             Dim G As GrilleTv = Grille("Race C")
+                             G.HeureJour = New TimeSpan(14, 30, 0)
+                             Serveur.Envoyer(ServeurEssai.Document(G))
                              Assert.True(Attendre(Function() Affichee(Ecran) IsNot Nothing))
                              Global.RemoteDisplay.My.MyProject.Forms.FormMain.Button1.PerformClick()
                              Using Flux As New FileStream(Path.Combine(RepertoireData, "GrilleTv.xml"), FileMode.Open)
                                  Dim Exportee As GrilleTv = CType(New XmlSerializer(GetType(GrilleTv)).Deserialize(Flux), GrilleTv)
                                  Assert.Equal("Race C", Exportee.NomCourse)
                                  Assert.Equal(4, Exportee.MesDonneesGrille.Count)
+                                 Assert.Equal(New TimeSpan(14, 30, 0), Exportee.HeureJour)
                              End Using
                          End Using
                      End Sub)
@@ -175,6 +197,8 @@ Public Class AffichageTests
                                  Assert.Equal(Color.Blue.ToArgb, Fond(2, 3))
                                  Assert.Equal(Color.Blue.ToArgb, Fond(Limite - 2, 3))
                                  Assert.Equal(Color.Lime.ToArgb, Fond(Limite + 2, 3))
+                                 Dim Message As Integer = (H * 4 + Vue.Height) \ 2
+                                 Assert.Contains(Color.Yellow.ToArgb, Enumerable.Range(0, Vue.Width).Select(Function(X) Vue.GetPixel(X, Message).ToArgb))
                              End Using
                          End Using
                      End Sub)

@@ -97,6 +97,8 @@ Public Class ReglagesTests
     Public Sub R5_LaLangueChoisieChangeLesTextesEtEstEnregistree()
         SurInterface(Sub()
                          Dim F As FormMain = Demarrer()
+                         F.lbEcran.SelectedIndex = 2
+                         F.cbNumeroCanal.SelectedValue = 4
                          Dim Langues As List(Of ToolStripItem) = F.tsmiLangue.DropDownItems.Cast(Of ToolStripItem).ToList
                          Assert.Equal({"en", "fr"}, Langues.Select(Function(L) CStr(L.Tag)))
                          Assert.Equal({"English", "Français"}, Langues.Select(Function(L) L.Text))
@@ -105,8 +107,12 @@ Public Class ReglagesTests
                          Assert.Equal("Outils", F.tsmiOutils.Text)
                          Assert.Equal("Appliquer", F.btAppliquer.Text)
                          Assert.Equal("Écran 1, Canal 1", Item(F, 0).Valeur)
+                         F.lbEcran.SelectedIndex = 0
+                         F.lbEcran.SelectedIndex = 2
+                         Assert.Equal(4, F.cbNumeroCanal.SelectedValue)
                          Fermer()
                          Assert.Equal("fr", Parametres.Lire().Langue)
+                         Assert.Equal(4, Parametres.Lire().Canaux(2))
                      End Sub)
     End Sub
 
