@@ -258,15 +258,17 @@ Public Class FormMain
 
     Private Sub EcrireParametres()
         Parametres.CoordonneesFeuGeneral = ControleFeuGeneral.Location
+        ReconstruireListeFeux()
+        Lightsmanagement.Parametres.Ecrire(Parametres)
+    End Sub
 
+    Private Sub ReconstruireListeFeux()
         ' The saved list is rebuilt from the controls on the map. Deletions, moves and edits since
         ' loading are written in the order of ControlesFeux.
         Parametres.GestionFeu.ListeFeux.Clear()
         For i As Integer = 0 To ControlesFeux.Count - 1
             AjouterItemFeu(ControlesFeux(i))
         Next
-
-        Lightsmanagement.Parametres.Ecrire(Parametres)
     End Sub
 
 #End Region
@@ -312,8 +314,9 @@ Public Class FormMain
             Feu.Stand = True
         End If
 
-        ' The new light is added to the settings list and to the map. The list is rebuilt from the
-        ' map on closing anyway.
+        ' The free number and place are chosen from the lights on the map, then the new light is
+        ' added to the settings list and to the map.
+        ReconstruireListeFeux()
         Feu.Numero = Parametres.GestionFeu.ObtenirNumeroDisponible
         Feu.Coordonnees = Parametres.GestionFeu.ObtenirCoordonneeDisponible
 
@@ -734,7 +737,9 @@ Public Class FormMain
                                 ' block 7 \ 5 = 1.
                                 IndexDepart = Parametres.NumeroFeuxDepart.IndexOf(.Numero)
 
-                                If IndexDepart <> -1 Then
+                                ' A block whose general number is 0 has no generic command, so it
+                                ' counts as outside the blocks.
+                                If IndexDepart <> -1 AndAlso Parametres.NumeroFeuxDepartCommandeGenerale(IndexDepart \ 5) <> 0 Then
 
                                     Index = IndexDepart \ 5
 
@@ -984,13 +989,15 @@ Public Class FormMain
 
         If frmPanneauEcranApercu Is Nothing Then
             frmPanneauEcranApercu = New FormPanneauEcran(True)
-            frmPanneauEcranApercu.Show(Me)
         End If
         frmPanneauEcranApercu.ClientSize = Panneau.Dimension.Size
         If Parametres.CoordonneesFormPanneauApercu = Point.Empty Then
             Parametres.CoordonneesFormPanneauApercu = New Point((Me.Width - frmPanneauEcranApercu.Width) \ 2, (Me.Height - frmPanneauEcranApercu.Height) \ 2)
         End If
         frmPanneauEcranApercu.Location = Parametres.CoordonneesFormPanneauApercu
+        If Not frmPanneauEcranApercu.Visible Then
+            frmPanneauEcranApercu.Show(Me)
+        End If
         Panneau.ControleDessin2 = frmPanneauEcranApercu
 
     End Sub

@@ -267,6 +267,16 @@ Public Class FormOptions
       End If
     End If
   End Sub
+
+  ''' <summary>
+  ''' Mono stores the text typed, not the one CellValidating put in the editing control, so the same
+  ''' rule is applied again to the value stored.
+  ''' </summary>
+  Private Sub dgvNumeroFeux_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvNumeroFeux.CellEndEdit
+    Dim I As Integer = 0
+    Integer.TryParse(CStr(dgvNumeroFeux.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), I)
+    dgvNumeroFeux.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Math.Max(I, 0)
+  End Sub
   
   Private Sub dgvNumeroFeux_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvNumeroFeux.RowValidating
     '

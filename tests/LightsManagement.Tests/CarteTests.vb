@@ -50,6 +50,12 @@ Public Class CarteTests
                          Assert.False(Stand.AfficherFeuJauneFixe)
                          Assert.False(F.ControlesFeux(0).AfficherFeuRouge)
                          Assert.True(F.ControlesFeux(0).AfficherFeuJauneFixe)
+                         ' The free number comes from the map: No. 2 renumbered 25, No. 3 deleted.
+                         F.ControlesFeux(1).Numero = 25
+                         Repondre(Sub(Question) Question.DialogResult = DialogResult.Yes)
+                         Menu(F, Stand, F.tsmiSupprimer)
+                         F.tsmiAjouterFeuPiste.PerformClick()
+                         Assert.Equal({1, 25, 2}, F.ControlesFeux.Select(Function(C) CInt(C.Numero)))
                      End Sub)
     End Sub
 
@@ -145,6 +151,12 @@ Public Class CarteTests
                                           .cbNombreFeuxDepart.SelectedValue = 10
                                           .dgvNumeroFeux.Rows(1).Cells(2).Value = 33
                                           .dgvNumeroFeux.Rows(1).Cells(5).Value = 97
+                                          For Each Saisie In {({0, 1, "-3"}), ({1, 3, "abc"})}
+                                              .dgvNumeroFeux.CurrentCell = .dgvNumeroFeux.Rows(Saisie(0)).Cells(Saisie(1))
+                                              .dgvNumeroFeux.BeginEdit(True)
+                                              .dgvNumeroFeux.EditingControl.Text = Saisie(2)
+                                              .dgvNumeroFeux.EndEdit()
+                                          Next
                                           .numTempoMin.Value = 4
                                           .numTempoMax.Value = 2
                                           .btOK.PerformClick()
@@ -155,7 +167,7 @@ Public Class CarteTests
                              Assert.Equal(2, .TempoMinFeuxDepart)
                              Assert.Equal(4, .TempoMaxFeuxDepart)
                              Assert.Equal(10, .NombreFeuxDepart)
-                             Assert.Equal(33, .NumeroFeuxDepart(7))
+                             Assert.Equal({0, 0, 0, 0, 0, 0, 0, 33, 0, 0}, .NumeroFeuxDepart.Select(Function(N) CInt(N)))
                              Assert.Equal({0, 97}, .NumeroFeuxDepartCommandeGenerale.Select(Function(N) CInt(N)))
                          End With
                          Assert.Equal(4, F.FeuxEnvoi.NombreEnvoiMax)
@@ -194,8 +206,11 @@ Public Class CarteTests
                          F.Parametres.NombreEnvoiMax = 6
                          F.Parametres.ModemRadio.PortDistant = 10007
                          F.Panneau.Dimension = New Rectangle(1, 2, 200, 50)
+                         F.tsmiApercuPanneauAffichage.PerformClick()
+                         F.frmPanneauEcranApercu.Location = New Point(300, 650)
                          Fermer()
                          F = Demarrer()
+                         Assert.Equal(New Point(300, 650), F.frmPanneauEcranApercu.Location)
                          Assert.Equal({1, 2}, F.ControlesFeux.Select(Function(C) CInt(C.Numero)))
                          Assert.Equal(5, F.ControlesFeux(0).Groupe)
                          Assert.Equal({False, True}, F.ControlesFeux.Select(Function(C) C.Stand))

@@ -93,15 +93,19 @@ Public Class RadioTests
     Public Sub L5_UnGroupeDansUnBlocDeFeuxDeDepartPartEnCommandeGenerique()
         SurInterface(Sub()
                          Using Modem As New ModemEssai(True)
-                             Dim F As FormMain = DemarrerAvec({Piste(11, 7), Piste(12, 7)},
+                             Dim F As FormMain = DemarrerAvec({Piste(11, 7), Piste(12, 7), Piste(21, 5), Piste(13, 5)},
                                                               Sub(P)
-                                                                  P.NumeroFeuxDepart.AddRange(New Byte() {11, 12, 13, 14, 15})
-                                                                  P.NumeroFeuxDepartCommandeGenerale.Add(95)
+                                                                  P.NumeroFeuxDepart.AddRange(New Byte() {11, 12, 13, 14, 15, 21, 22, 23, 24, 25})
+                                                                  P.NumeroFeuxDepartCommandeGenerale.AddRange(New Byte() {95, 0})
                                                               End Sub)
                              ModemEssai.Cliquer(F.ControlesFeux(1).pbFeuVert)
-                             Assert.True(Attendre(Function() Modem.Trames.Count = 3 AndAlso F.ControlesFeux.All(Function(C) C.CouleurFondTexte = Color.Green)))
+                             Assert.True(Attendre(Function() Modem.Trames.Count = 3 AndAlso F.ControlesFeux.Take(2).All(Function(C) C.CouleurFondTexte = Color.Green)))
                              Assert.Equal({"95:5", "11:8", "12:8"}, Modem.Ordres)
-                             Assert.True(F.ControlesFeux.All(Function(C) C.CouleurFeu = EnumCouleurFeu.Vert))
+                             Assert.True(F.ControlesFeux.Take(2).All(Function(C) C.CouleurFeu = EnumCouleurFeu.Vert))
+                             ' A block whose general number is 0 is reached light by light.
+                             ModemEssai.Cliquer(F.ControlesFeux(3).pbFeuVert)
+                             Assert.True(Attendre(Function() Modem.Trames.Count = 7))
+                             Assert.Equal({"21:5", "13:5"}, Modem.Ordres.Skip(3).Where(Function(O) O.EndsWith(":5")))
                          End Using
                      End Sub)
     End Sub
