@@ -114,6 +114,12 @@ Public Class FormTV
         Loop
     End Sub
 
+    ''' <summary>A state signalled before the window had its handle is shown now.</summary>
+    Protected Overrides Sub OnHandleCreated(e As EventArgs)
+        MyBase.OnHandleCreated(e)
+        AfficherEtat()
+    End Sub
+
     Private Sub Signaler(Connecte As Boolean)
         _Connecte = Connecte
         Try
