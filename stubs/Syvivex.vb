@@ -20,7 +20,14 @@ Namespace Syvivex.Controles
         <ComponentModel.Browsable(False), ComponentModel.DesignerSerializationVisibility(ComponentModel.DesignerSerializationVisibility.Hidden)>
         Public Property Value As IPAddress
             Get
-                Return New IPAddress(Text.Replace(" ", "").Split("."c).Select(Function(Partie) CByte(Partie)).ToArray())
+                ' Always an address, as the control's own fields give: a part over 255 is kept to 255,
+                ' a part that is missing or not a number is 0.
+                Dim Parties() As String = Text.Replace(" ", "").Split("."c)
+                Return New IPAddress(Enumerable.Range(0, 4).Select(Function(i)
+                                                                       Dim Octet As Integer = 0
+                                                                       If i < Parties.Length Then Integer.TryParse(Parties(i), Octet)
+                                                                       Return CByte(Math.Min(255, Math.Max(0, Octet)))
+                                                                   End Function).ToArray())
             End Get
             Set(Valeur As IPAddress)
                 Text = String.Join(" . ", Valeur.GetAddressBytes().Select(Function(Octet) Octet.ToString("000")))

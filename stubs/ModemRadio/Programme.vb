@@ -2,9 +2,10 @@
 ' without the hardware.
 '   mono ModemRadio.exe [PortLocal [PortProgramme]]   UDP, 10000 and 10001 unless told
 '   mono ModemRadio.exe /dev/pts/N                    the far end of socat's pty pair
-' Each order frame with a good CRC is printed, the light keeps its colour (number 100 sets every
-' light) and the sender gets the acknowledgement; a state request is answered with the light's own
-' colour. A line "number colour" typed here sends a request frame to the program.
+' Each order frame with a good CRC is printed, the light keeps its colour (a number over 90, the
+' general 100 or a block's general number, sets every light: the stand-in does not know the blocks)
+' and the sender gets the acknowledgement; a state request is answered with the light's own colour.
+' A line "number colour" typed here sets that light's colour and sends a request frame to the program.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -34,7 +35,10 @@ Module Programme
             Dim Ligne As String = Console.ReadLine()
             If Ligne Is Nothing Then Exit Do
             Dim Parties() As String = Ligne.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
-            If Parties.Length = 2 Then Envoyer(Trame(CByte(Parties(0)), CByte(Parties(1))))
+            If Parties.Length = 2 Then
+                Regler(CByte(Parties(0)), CByte(Parties(1)))
+                Envoyer(Trame(CByte(Parties(0)), CByte(Parties(1))))
+            End If
         Loop
     End Sub
 
@@ -73,6 +77,17 @@ Module Programme
         Loop
     End Sub
 
+    ''' <summary>The light takes the colour; a number over 90 sets every light.</summary>
+    Private Sub Regler(Numero As Byte, Couleur As Byte)
+        If Numero > 90 Then
+            For n As Integer = 0 To 100
+                _Couleurs(n) = Couleur
+            Next
+        Else
+            _Couleurs(Numero) = Couleur
+        End If
+    End Sub
+
     ''' <summary>Handles each whole frame in the buffer and keeps a frame cut at its end.</summary>
     Private Sub Traiter(Tampon As List(Of Byte))
         Do
@@ -91,12 +106,8 @@ Module Programme
             Console.WriteLine("Light " & Numero & " colour " & Couleur)
             If Couleur = DEMANDE_ETAT Then
                 Couleur = _Couleurs(Math.Min(Numero, CByte(100)))
-            ElseIf Numero = 100 Then
-                For n As Integer = 0 To 100
-                    _Couleurs(n) = Couleur
-                Next
             Else
-                _Couleurs(Numero) = Couleur
+                Regler(Numero, Couleur)
             End If
             Dim Ack() As Byte = {6, Numero, Couleur, Octets(8), 0, 0}
             Dim Controle As UInteger = CRC.CalculerCrcInverser(Ack, &H8408, &HFFFF, 0, 3)
