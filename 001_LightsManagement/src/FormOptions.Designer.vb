@@ -211,7 +211,6 @@ Partial Class FormOptions
     Me.cbNombreFeuxDepart.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
     Me.cbNombreFeuxDepart.FormattingEnabled = true
     Me.cbNombreFeuxDepart.ImageList = Nothing
-    Me.cbNombreFeuxDepart.ItemHeight = 13
     Me.cbNombreFeuxDepart.Location = New System.Drawing.Point(180, 60)
     Me.cbNombreFeuxDepart.Name = "cbNombreFeuxDepart"
     Me.cbNombreFeuxDepart.Size = New System.Drawing.Size(75, 21)
@@ -277,7 +276,6 @@ Partial Class FormOptions
     Me.cbFeu.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
     Me.cbFeu.FormattingEnabled = true
     Me.cbFeu.ImageList = Nothing
-    Me.cbFeu.ItemHeight = 13
     Me.cbFeu.Location = New System.Drawing.Point(180, 60)
     Me.cbFeu.Name = "cbFeu"
     Me.cbFeu.Size = New System.Drawing.Size(219, 21)
@@ -376,7 +374,6 @@ Partial Class FormOptions
     Me.cbModeImage.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
     Me.cbModeImage.FormattingEnabled = true
     Me.cbModeImage.ImageList = Nothing
-    Me.cbModeImage.ItemHeight = 13
     Me.cbModeImage.Location = New System.Drawing.Point(180, 78)
     Me.cbModeImage.Name = "cbModeImage"
     Me.cbModeImage.Size = New System.Drawing.Size(145, 21)

@@ -269,13 +269,22 @@ Public Class FormOptions
   End Sub
 
   ''' <summary>
-  ''' Mono stores the text typed, not the one CellValidating put in the editing control, so the same
-  ''' rule is applied again to the value stored.
+  ''' Mono reads the text typed as a value of the type the cell holds, and stores it before
+  ''' CellValidating: a cell holding a number refuses letters and keeps a negative. The value is
+  ''' held as text while it is edited, and the same rule is applied to the value stored.
   ''' </summary>
+  Private Sub dgvNumeroFeux_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvNumeroFeux.CellBeginEdit
+    With dgvNumeroFeux.Rows(e.RowIndex).Cells(e.ColumnIndex)
+      If .Value IsNot Nothing Then .Value = .Value.ToString()
+    End With
+  End Sub
+
   Private Sub dgvNumeroFeux_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvNumeroFeux.CellEndEdit
     Dim I As Integer = 0
-    Integer.TryParse(CStr(dgvNumeroFeux.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), I)
-    dgvNumeroFeux.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Math.Max(I, 0)
+    With dgvNumeroFeux.Rows(e.RowIndex).Cells(e.ColumnIndex)
+      Integer.TryParse(CStr(.Value), I)
+      .Value = Math.Max(I, 0)
+    End With
   End Sub
   
   Private Sub dgvNumeroFeux_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvNumeroFeux.RowValidating

@@ -241,7 +241,6 @@ Partial Class FormPanneau
         Me.cbEcran.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbEcran.FormattingEnabled = True
         Me.cbEcran.ImageList = Nothing
-        Me.cbEcran.ItemHeight = 13
         Me.cbEcran.Location = New System.Drawing.Point(153, 129)
         Me.cbEcran.Name = "cbEcran"
         Me.cbEcran.Size = New System.Drawing.Size(128, 21)

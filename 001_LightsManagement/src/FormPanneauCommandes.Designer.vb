@@ -217,7 +217,6 @@ Partial Class FormPanneauCommandes
         Me.cbMode.Font = New System.Drawing.Font("Segoe UI", 8.25!)
         Me.cbMode.FormattingEnabled = True
         Me.cbMode.ImageList = Nothing
-        Me.cbMode.ItemHeight = 13
         Me.cbMode.Location = New System.Drawing.Point(24, 23)
         Me.cbMode.Name = "cbMode"
         Me.cbMode.Size = New System.Drawing.Size(278, 21)
@@ -257,7 +256,6 @@ Partial Class FormPanneauCommandes
         Me.cbModePortSerie.Font = New System.Drawing.Font("Segoe UI", 8.25!)
         Me.cbModePortSerie.FormattingEnabled = True
         Me.cbModePortSerie.ImageList = Nothing
-        Me.cbModePortSerie.ItemHeight = 13
         Me.cbModePortSerie.Location = New System.Drawing.Point(24, 52)
         Me.cbModePortSerie.Name = "cbModePortSerie"
         Me.cbModePortSerie.Size = New System.Drawing.Size(89, 21)
@@ -773,7 +771,6 @@ Partial Class FormPanneauCommandes
         Me.cbMessages.Font = New System.Drawing.Font("Segoe UI", 8.25!)
         Me.cbMessages.FormattingEnabled = True
         Me.cbMessages.ImageList = Nothing
-        Me.cbMessages.ItemHeight = 13
         Me.cbMessages.Location = New System.Drawing.Point(24, 23)
         Me.cbMessages.Name = "cbMessages"
         Me.cbMessages.Size = New System.Drawing.Size(278, 21)

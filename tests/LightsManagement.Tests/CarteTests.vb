@@ -151,7 +151,9 @@ Public Class CarteTests
                                           .cbNombreFeuxDepart.SelectedValue = 10
                                           .dgvNumeroFeux.Rows(1).Cells(2).Value = 33
                                           .dgvNumeroFeux.Rows(1).Cells(5).Value = 97
+                                          ' Typed over a saved number: letters and negatives become 0.
                                           For Each Saisie In {({0, 1, "-3"}), ({1, 3, "abc"})}
+                                              .dgvNumeroFeux.Rows(Saisie(0)).Cells(Saisie(1)).Value = CByte(7)
                                               .dgvNumeroFeux.CurrentCell = .dgvNumeroFeux.Rows(Saisie(0)).Cells(Saisie(1))
                                               .dgvNumeroFeux.BeginEdit(True)
                                               .dgvNumeroFeux.EditingControl.Text = Saisie(2)
