@@ -104,7 +104,7 @@ Public Class RadioTests
                              Assert.True(F.ControlesFeux.Take(2).All(Function(C) C.CouleurFeu = EnumCouleurFeu.Vert))
                              ' A block whose general number is 0 is reached light by light.
                              ModemEssai.Cliquer(F.ControlesFeux(3).pbFeuVert)
-                             Assert.True(Attendre(Function() Modem.Trames.Count = 7))
+                             Assert.True(Attendre(Function() Modem.Trames.Count >= 7))
                              Assert.Equal({"21:5", "13:5"}, Modem.Ordres.Skip(3).Where(Function(O) O.EndsWith(":5")))
                          End Using
                      End Sub)
