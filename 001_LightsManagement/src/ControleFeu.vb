@@ -52,8 +52,8 @@ Public Class ControleFeu
     Public Property AfficherFeuVert() As Boolean
         Get
             ' Visible reads False while this control or one of its parents is hidden. The Afficher
-            ' getters and the count in CalculerTaillePanel therefore follow what is on screen, not
-            ' the last value set.
+            ' getters therefore follow what is on screen, not the last value set, and
+            ' CalculerTaillePanel counts again when the control is shown.
             Return pbFeuVert.Visible
         End Get
         Set(ByVal Valeur As Boolean)
@@ -244,6 +244,11 @@ Public Class ControleFeu
         pbFeu.Left = (Me.Width - pbFeu.Width) \ 2
     End Sub
 
+    Private Sub ControleFeu_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        ' Buttons set while the form was hidden were counted as hidden.
+        CalculerTaillePanel()
+    End Sub
+
     Private Sub ControleFeu_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         ' Separator drawn 2 px above the button panel.
         e.Graphics.DrawLine(Pens.DimGray, 0, flpChoixFeu.Top - 2, Me.Width, flpChoixFeu.Top - 2)
@@ -308,7 +313,7 @@ Public Class ControleFeu
     End Function
 
     ''' <summary>
-    ''' Each row is 21 px. Up to four visible buttons use one row, more use two. Because the control
+    ''' Each row is 21 px. Up to five visible buttons use one row, more use two. Because the control
     ''' auto-sizes, this also resizes the panel.
     ''' </summary>
     Private Sub CalculerTaillePanel()
@@ -321,7 +326,7 @@ Public Class ControleFeu
             If flpChoixFeu.Controls(i).Visible Then NbFeuVisible += 1
         Next
 
-        If NbFeuVisible > 4 Then
+        If NbFeuVisible > 5 Then
             flpChoixFeu.Height = 42
         Else
             flpChoixFeu.Height = 21
@@ -379,7 +384,7 @@ Public Class ControleFeu
         Select Case _CouleurFeu
             Case EnumCouleurFeu.Vert
                 pbFeu.Image = My.Resources.FeuVert2
-            Case EnumCouleurFeu.Jaune
+            Case EnumCouleurFeu.Jaune, EnumCouleurFeu.JauneFixe
                 pbFeu.Image = My.Resources.FeuJaune2
             Case EnumCouleurFeu.SafetyCar
                 pbFeu.Image = My.Resources.SafetyCar2

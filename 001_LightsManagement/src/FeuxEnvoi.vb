@@ -58,6 +58,7 @@ Public Class FeuxEnvoi
       _SerialPort = New Connexion.SerialPort
       _SerialPort.OuvrirConnexion(PortCom, 9600, Parity.None, 8, StopBits.One)
     Catch ex As Exception
+      RemoveHandler _Timer.Elapsed, AddressOf _Timer_Elapsed
       Throw
     End Try
   End Sub
@@ -71,13 +72,16 @@ Public Class FeuxEnvoi
       _UdpClient.Encodage = System.Text.Encoding.GetEncoding(1252)
       _UdpClient.OuvrirConnexion(PortLocal, "", AdresseIpDistante, PortDistant)
     Catch ex As Exception
+      RemoveHandler _Timer.Elapsed, AddressOf _Timer_Elapsed
       Throw
     End Try
   End Sub
 
   Public Sub FermerConnexion()
     ' Arret du timer d'envoi des ordres d'allumage/extinction des feux.
-    SupprimerFeuxEnvoi()
+    SyncLock _SyncObjet
+      SupprimerFeuxEnvoi()
+    End SyncLock
     ' This undoes the AddHandler made in OuvrirConnexion.
     RemoveHandler _Timer.Elapsed, AddressOf _Timer_Elapsed
     _Timer.Enabled = False
@@ -164,6 +168,8 @@ Public Class FeuxEnvoi
       End SyncLock
     Catch ex As Exception
       TraceApp.Ecrire(ex)
+      ' A failed send leaves its order queued, so the timer goes on with the queue.
+      If _FeuxEnvoi.Count <> 0 Then _Timer.Enabled = True
     End Try
   End Sub
 

@@ -401,6 +401,7 @@ Public Class FormMain
             RemoveHandler _ControleFeuMenu.FeuCliquer, AddressOf FeuCliquer
             ControlesFeux.Remove(_ControleFeuMenu)
             Me.Controls.Remove(_ControleFeuMenu)
+            _ControleFeuMenu.Dispose()
             _ControleFeuMenu = Nothing
         End If
 
@@ -1016,6 +1017,7 @@ Public Class FormMain
 #Region "Fond"
 
     Private Sub AfficherImageFond()
+        Dim ImagePrecedente As Image = pbImageFond.Image
         Try
             If Parametres.ImageFond <> "" Then
                 ' If loading fails, the previous image and size mode stay in place and the path is
@@ -1026,6 +1028,8 @@ Public Class FormMain
             End If
 
             pbImageFond.SizeMode = Parametres.ModeImage
+            ' The image replaced is released, with the file it holds open.
+            If ImagePrecedente IsNot Nothing Then ImagePrecedente.Dispose()
         Catch ex As Exception
             MessageBox.Show(My.Resources.lang.MessageErreurImageFond & vbNewLine & Parametres.ImageFond, My.Resources.lang.Question, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

@@ -164,7 +164,7 @@ Public Class FormOptions
       For I = 0 To dgvNumeroFeux.RowCount - 1
         For J = 0 To dgvNumeroFeux.ColumnCount - 1
           If J <> dgvNumeroFeux.ColumnCount - 1 Then
-            ' CByte requires 0 to 255; a larger address throws OverflowException.
+            ' The grid's rule keeps each address from 0 to 255, as CByte requires.
             .NumeroFeuxDepart.Add(CByte(dgvNumeroFeux.Rows.Item(I).Cells(J).Value))
           Else
             .NumeroFeuxDepartCommandeGenerale.Add(CByte(dgvNumeroFeux.Rows.Item(I).Cells(J).Value))
@@ -256,9 +256,9 @@ Public Class FormOptions
         Dim I As Integer = 0
         '
         If e.FormattedValue IsNot Nothing Then
-          ' TryParse leaves 0 on failure, so "abc" becomes 0, as does "-3" below.
+          ' TryParse leaves 0 on failure, so "abc" becomes 0, as do "-3" and "300" below.
           Integer.TryParse(e.FormattedValue.ToString(), I)
-          If I < 0 Then
+          If I < 0 OrElse I > Byte.MaxValue Then
             I = 0
           End If
         End If
@@ -283,7 +283,7 @@ Public Class FormOptions
     Dim I As Integer = 0
     With dgvNumeroFeux.Rows(e.RowIndex).Cells(e.ColumnIndex)
       Integer.TryParse(CStr(.Value), I)
-      .Value = Math.Max(I, 0)
+      .Value = If(I < 0 OrElse I > Byte.MaxValue, 0, I)
     End With
   End Sub
   

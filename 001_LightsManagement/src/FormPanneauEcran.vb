@@ -94,12 +94,16 @@ Public Class FormPanneauEcran
 
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
 
+        ' Opaque skips the background erase, so what the image does not cover is cleared here.
+        e.Graphics.Clear(BackColor)
         Try
-            ' Affichage
-            If FormMain.Panneau.ImageGraphic IsNot Nothing Then
+            ' Affichage: ImageGraphic gives a copy, drawn once and released.
+            Dim ImagePanneau As Bitmap = FormMain.Panneau.ImageGraphic
+            If ImagePanneau IsNot Nothing Then
                 ' The image is drawn at its own size from the top-left corner; any part beyond the
                 ' client area is clipped.
-                e.Graphics.DrawImageUnscaled(FormMain.Panneau.ImageGraphic, 0, 0)
+                e.Graphics.DrawImageUnscaled(ImagePanneau, 0, 0)
+                ImagePanneau.Dispose()
             End If
         Catch ex As Exception
 

@@ -224,7 +224,7 @@ Public Class FormProcedureDepart
         End While
 
         If EnvoiCommande AndAlso ListeFeux.Count <> 0 Then
-            FormMain.FeuxEnvoi.AjouterFeuEnvoi(ListeFeux.ToArray, ControleFeu.EnumCouleurFeu.Rouge, False)
+            FormMain.FeuxEnvoi.AjouterFeuEnvoi(ListeFeux.ToArray, ControleFeu.EnumCouleurFeu.Jaune, False)
         End If
 
         FormMain.Panneau.ProcedureDepartFeuxJaunes(_ClignotementJaune)

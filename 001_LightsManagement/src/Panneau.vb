@@ -123,7 +123,9 @@ Public Class Panneau
         SyncLock _SyncObjet
             ' Must run before anything is drawn, because Dessiner does nothing while _Graphic
             ' is Nothing. Run it again after Dimension changes so the bitmap matches the new
-            ' size.
+            ' size; the previous bitmap and its Graphics are released.
+            If _Graphic IsNot Nothing Then _Graphic.Dispose()
+            If _ImageGraphic IsNot Nothing Then _ImageGraphic.Dispose()
             _ImageGraphic = New Bitmap(Dimension.Width, Dimension.Height, Imaging.PixelFormat.Format32bppArgb)
             _Graphic = Graphics.FromImage(_ImageGraphic)
             _Graphic.TextRenderingHint = TextRenderingHint.AntiAliasGridFit
@@ -256,7 +258,7 @@ Public Class Panneau
         If _Message IsNot Nothing Then
             ' Scrolling text is drawn at a point and can run past the message zone. The clip
             ' keeps it out of the mode and image zones.
-            _Graphic.Clip = New Region(EmplacementMessages)
+            _Graphic.SetClip(EmplacementMessages)
             _Graphic.FillRectangle(_CouleurFondMessage, EmplacementMessages)
             If Not _Message.Defilant Then
                 _Graphic.DrawString(_Message.Texte, _FontMessage, _CouleurTexteMessage, EmplacementMessages, _FormatMessage)
@@ -313,7 +315,7 @@ Public Class Panneau
         _Graphic.FillRectangle(BrosseFeux, EmplacementFeuGeneral)
 
         'Dessine le Safety Car dans le Feu
-        If _FeuGeneralCouleur = ControleFeu.EnumCouleurFeu.SafetyCar AndAlso Not _FeuxJaunesClignotement Then
+        If _FeuGeneralCouleur = ControleFeu.EnumCouleurFeu.SafetyCar AndAlso Not _FeuGeneralClignotement Then
             ' Letter height is about three quarters of the light's height. For example, a
             ' light 60 px high gives 46 px.
             PoliceCaractereSafetyCar = New Font(FontFamily.GenericSansSerif, CInt(EmplacementFeuGeneral.Height / 1.3), FontStyle.Bold, GraphicsUnit.Pixel)

@@ -87,13 +87,13 @@ Public Class Parametres
             ' ReDim Preserve gives the array indices 0 to 10 again. It keeps the values read and
             ' fills any added entries with False, so a file holding a shorter array can still be
             ' indexed by every command number up to 10.
-            If Parametres.ConfigurationFeuGeneral.Length <> 10 Then
+            If Parametres.ConfigurationFeuGeneral.Length <> 11 Then
                 ReDim Preserve Parametres.ConfigurationFeuGeneral(10)
             End If
-            If Parametres.ConfigurationFeuxPiste.Length <> 10 Then
+            If Parametres.ConfigurationFeuxPiste.Length <> 11 Then
                 ReDim Preserve Parametres.ConfigurationFeuxPiste(10)
             End If
-            If Parametres.ConfigurationFeuxStand.Length <> 10 Then
+            If Parametres.ConfigurationFeuxStand.Length <> 11 Then
                 ReDim Preserve Parametres.ConfigurationFeuxStand(10)
             End If
         End If

@@ -285,11 +285,12 @@ Public Class FormMain
 
         ' Setting DataSource fires SelectedValueChanged. With the handler attached, that would
         ' store the text box into the current image slot and move _ImageSelectionner while the
-        ' language is being switched.
+        ' language is being switched. The new list then shows the slot being edited.
         RemoveHandler cbSelectionnerImage.SelectedValueChanged, AddressOf cbSelectionnerImage_SelectedValueChanged
         cbSelectionnerImage.ValueMember = "Id"
         cbSelectionnerImage.DisplayMember = "Valeur"
         cbSelectionnerImage.DataSource = ListeElement.ToArray()
+        cbSelectionnerImage.SelectedValue = _ImageSelectionner
         AddHandler cbSelectionnerImage.SelectedValueChanged, AddressOf cbSelectionnerImage_SelectedValueChanged
 
         lblCheminImage.Text = My.Resources.lang.CheminImage + " :"

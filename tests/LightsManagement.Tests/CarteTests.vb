@@ -60,6 +60,19 @@ Public Class CarteTests
     End Sub
 
     <Fact>
+    Public Sub LesBoutonsReglesAvantQueLaFenetreSAfficheGardentLeursDeuxRangees()
+        SurInterface(Sub()
+                         Using Hote As New Form
+                             Dim Feu As New ControleFeu
+                             Hote.Controls.Add(Feu)
+                             Feu.AfficherFeuBleu = False
+                             Hote.Show()
+                             Assert.Equal(42, Feu.flpChoixFeu.Height)
+                         End Using
+                     End Sub)
+    End Sub
+
+    <Fact>
     Public Sub LeNumeroEtLaPlaceLibresSautentCeuxQuiSontPris()
         Dim Feux As New Feux
         For Each Numero As Byte In {1, 2, 4}
@@ -151,8 +164,8 @@ Public Class CarteTests
                                           .cbNombreFeuxDepart.SelectedValue = 10
                                           .dgvNumeroFeux.Rows(1).Cells(2).Value = 33
                                           .dgvNumeroFeux.Rows(1).Cells(5).Value = 97
-                                          ' Typed over a saved number: letters and negatives become 0.
-                                          For Each Saisie In {({0, 1, "-3"}), ({1, 3, "abc"})}
+                                          ' Typed over a saved number: letters, negatives and numbers over 255 become 0.
+                                          For Each Saisie In {({0, 1, "-3"}), ({1, 3, "abc"}), ({0, 5, "300"})}
                                               .dgvNumeroFeux.Rows(Saisie(0)).Cells(Saisie(1)).Value = CByte(7)
                                               .dgvNumeroFeux.CurrentCell = .dgvNumeroFeux.Rows(Saisie(0)).Cells(Saisie(1))
                                               .dgvNumeroFeux.BeginEdit(True)
@@ -228,7 +241,8 @@ Public Class CarteTests
     <Fact>
     Public Sub UnTableauDeConfigurationPlusCourtEstRallongeAOnzeEntrees()
         File.WriteAllText(Path.Combine(RepertoireData, "Settings.xml"),
-            "<?xml version=""1.0""?><Parametres><ConfigurationFeuxPiste><boolean>true</boolean><boolean>true</boolean></ConfigurationFeuxPiste></Parametres>")
+            "<?xml version=""1.0""?><Parametres><ConfigurationFeuGeneral>" & String.Concat(Enumerable.Repeat("<boolean>true</boolean>", 10)) &
+            "</ConfigurationFeuGeneral><ConfigurationFeuxPiste><boolean>true</boolean><boolean>true</boolean></ConfigurationFeuxPiste></Parametres>")
         Dim P As Parametres = Parametres.Lire()
         Assert.Equal(11, P.ConfigurationFeuxPiste.Length)
         Assert.Equal({True, True, False}, P.ConfigurationFeuxPiste.Take(3))

@@ -60,7 +60,8 @@ Public Class ProcedureDepartTests
                              Procedure.btDemarrer.PerformClick()
                              Assert.Equal(500, Procedure.Timer1.Interval)
                              Assert.Equal({6, 7, 8, 9, 10}, Rouges(Procedure))
-                             Assert.True(Attendre(Function() Allumes(Modem).Length = 10))
+                             ' Row one is sent the blinking yellow, the other rows red.
+                             Assert.True(Attendre(Function() Allumes(Modem).SequenceEqual({6, 7, 8, 9, 10}) AndAlso Enumerable.Range(31, 5).All(Function(n) Modem.Couleurs(n) = ControleFeu.EnumCouleurFeu.Jaune)))
                              Tic(Procedure)
                              Assert.Equal(Color.Yellow.ToArgb, CType(Procedure.pbFeu1.Image, Bitmap).GetPixel(10, 10).ToArgb)
                              Procedure.btEteindre.PerformClick()
@@ -96,9 +97,9 @@ Public Class ProcedureDepartTests
                              Next
                              Assert.Equal(Attendus, Rouges(Procedure))
                              Assert.True(Attendre(Function() Allumes(Modem).SequenceEqual(Attendus)))
-                             ' Cancelling sends red to row one as well, the yellow row of the gantry.
+                             ' Cancelling sends yellow to row one and red to the other rows.
                              Procedure.btDemarrer.PerformClick()
-                             Assert.True(Attendre(Function() Allumes(Modem).Length = Nombre))
+                             Assert.True(Attendre(Function() Allumes(Modem).SequenceEqual(Attendus.Where(Function(n) n > 5))))
                          End Using
                      End Sub)
     End Sub

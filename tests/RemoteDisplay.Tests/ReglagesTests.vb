@@ -99,6 +99,7 @@ Public Class ReglagesTests
                          Dim F As FormMain = Demarrer()
                          F.lbEcran.SelectedIndex = 2
                          F.cbNumeroCanal.SelectedValue = 4
+                         F.cbSelectionnerImage.SelectedValue = CInt(ImagesDurees.EnumImageDuree.ImageAccueil)
                          Dim Langues As List(Of ToolStripItem) = F.tsmiLangue.DropDownItems.Cast(Of ToolStripItem).ToList
                          Assert.Equal({"en", "fr"}, Langues.Select(Function(L) CStr(L.Tag)))
                          Assert.Equal({"English", "Français"}, Langues.Select(Function(L) L.Text))
@@ -107,6 +108,7 @@ Public Class ReglagesTests
                          Assert.Equal("Outils", F.tsmiOutils.Text)
                          Assert.Equal("Appliquer", F.btAppliquer.Text)
                          Assert.Equal("Écran 1, Canal 1", Item(F, 0).Valeur)
+                         Assert.Equal(CInt(ImagesDurees.EnumImageDuree.ImageAccueil), F.cbSelectionnerImage.SelectedValue)
                          F.lbEcran.SelectedIndex = 0
                          F.lbEcran.SelectedIndex = 2
                          Assert.Equal(4, F.cbNumeroCanal.SelectedValue)
