@@ -295,7 +295,7 @@ Public Class Panneau
                     BrosseFeux = Brushes.Black
                 Case ControleFeu.EnumCouleurFeu.Rouge
                     BrosseFeux = Brushes.Red
-                Case ControleFeu.EnumCouleurFeu.Jaune
+                Case ControleFeu.EnumCouleurFeu.Jaune, ControleFeu.EnumCouleurFeu.JauneFixe
                     BrosseFeux = Brushes.Yellow
                 Case ControleFeu.EnumCouleurFeu.SafetyCar
                     BrosseFeux = Brushes.Yellow
