@@ -94,28 +94,28 @@ Public Class FormPanneauCommandes
 
     Public Sub AfficherTexteCulture()
 
-        Dim _selectedDataSource As New List(Of IntItem)
+        Dim _ListeModes As New List(Of IntItem)
 
         Me.Text = My.Resources.lang.CommandesPanneauAffichage
 
         tpMode.Text = My.Resources.lang.Mode
         gbMode.Text = My.Resources.lang.Mode
-        _selectedDataSource.Clear()
-        _selectedDataSource.Add(New IntItem(0, My.Resources.lang.HeureJour))
-        _selectedDataSource.Add(New IntItem(1, My.Resources.lang.TempsEcoule))
-        _selectedDataSource.Add(New IntItem(2, My.Resources.lang.TempsRestant))
-        _selectedDataSource.Add(New IntItem(3, My.Resources.lang.CompteTour))
-        ' The ids are not contiguous and there is no 4. btModeAppliquer_Click and AfficherMode
-        ' test these same numbers, so they must change together.
-        _selectedDataSource.Add(New IntItem(5, "TAG Heuer HL 960"))
-        _selectedDataSource.Add(New IntItem(6, "TAG Heuer HL 980"))
+        _ListeModes.Clear()
+        _ListeModes.Add(New IntItem(Panneau.EnumMode.HeureJour, My.Resources.lang.HeureJour))
+        _ListeModes.Add(New IntItem(Panneau.EnumMode.TempsEcoule, My.Resources.lang.TempsEcoule))
+        _ListeModes.Add(New IntItem(Panneau.EnumMode.TempsRestant, My.Resources.lang.TempsRestant))
+        _ListeModes.Add(New IntItem(Panneau.EnumMode.CompteTour, My.Resources.lang.CompteTour))
+        ' There is no FeuxDepart item. btModeAppliquer_Click and AfficherMode test these same
+        ' values, so they must change together.
+        _ListeModes.Add(New IntItem(Panneau.EnumMode.TagHeuerHL960, "TAG Heuer HL 960"))
+        _ListeModes.Add(New IntItem(Panneau.EnumMode.TagHeuerHL980, "TAG Heuer HL 980"))
         ' The handler is detached while the data source is rebound, so the rebinding does not run
         ' AfficherMode. The selection is then cleared, and no mode is shown until Load sets
         ' SelectedValue.
         RemoveHandler cbMode.SelectedValueChanged, AddressOf cbMode_SelectedValueChanged
         cbMode.ValueMember = "Id"
         cbMode.DisplayMember = "Valeur"
-        cbMode.DataSource = _selectedDataSource.ToArray
+        cbMode.DataSource = _ListeModes.ToArray
         cbMode.SelectedItem = Nothing
         AddHandler cbMode.SelectedValueChanged, AddressOf cbMode_SelectedValueChanged
         chkMessageDefilant.Text = My.Resources.lang.MessageDefilant
@@ -192,11 +192,11 @@ Public Class FormPanneauCommandes
 
                 Select Case .Mode
 
-                    Case 1 : .TempsEcoule = tsModeTemps.Value
-                    Case 2 : .TempsRestant = tsModeTemps.Value
+                    Case Panneau.EnumMode.TempsEcoule : .TempsEcoule = tsModeTemps.Value
+                    Case Panneau.EnumMode.TempsRestant : .TempsRestant = tsModeTemps.Value
                     ' The lap counter accepts -9999 to 9999.
-                    Case 3 : .CompteTour = numModeCompteTour.Value
-                    Case 5, 6
+                    Case Panneau.EnumMode.CompteTour : .CompteTour = numModeCompteTour.Value
+                    Case Panneau.EnumMode.TagHeuerHL960, Panneau.EnumMode.TagHeuerHL980
                         ' With no port selected, the previous PortSerie is kept.
                         If cbModePortSerie.SelectedItem IsNot Nothing Then .PortSerie = cbModePortSerie.SelectedItem.ToString
 
@@ -212,7 +212,7 @@ Public Class FormPanneauCommandes
 
         Catch ex As Exception
 
-            If FormMain.Panneau.Mode = 5 OrElse FormMain.Panneau.Mode = 6 Then
+            If FormMain.Panneau.Mode = Panneau.EnumMode.TagHeuerHL960 OrElse FormMain.Panneau.Mode = Panneau.EnumMode.TagHeuerHL980 Then
                 MessageBox.Show(My.Resources.lang.MessageErreurConnexion & vbCrLf & vbCrLf & ex.Message, My.Resources.lang.Erreur, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
                 MessageBox.Show(My.Resources.lang.MessageErreurSurvenue & vbCrLf & vbCrLf & ex.Message, My.Resources.lang.Erreur, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -389,13 +389,13 @@ Public Class FormPanneauCommandes
 
         Select Case cbMode.SelectedValue
 
-            Case 0
+            Case Panneau.EnumMode.HeureJour
 
                 tsModeTemps.Visible = False
                 numModeCompteTour.Visible = False
                 cbModePortSerie.Visible = False
 
-            Case 1
+            Case Panneau.EnumMode.TempsEcoule
 
                 'temps écouler
                 tsModeTemps.Value = FormMain.Panneau.TempsEcoule
@@ -403,7 +403,7 @@ Public Class FormPanneauCommandes
                 numModeCompteTour.Visible = False
                 cbModePortSerie.Visible = False
 
-            Case 2
+            Case Panneau.EnumMode.TempsRestant
 
                 'temps restant
                 tsModeTemps.Value = FormMain.Panneau.TempsRestant
@@ -411,7 +411,7 @@ Public Class FormPanneauCommandes
                 numModeCompteTour.Visible = False
                 cbModePortSerie.Visible = False
 
-            Case 3
+            Case Panneau.EnumMode.CompteTour
 
                 'compte tour
                 tsModeTemps.Visible = False
@@ -419,9 +419,9 @@ Public Class FormPanneauCommandes
                 numModeCompteTour.Visible = True
                 cbModePortSerie.Visible = False
 
-            Case 4
+            Case Panneau.EnumMode.FeuxDepart
 
-            Case 5, 6
+            Case Panneau.EnumMode.TagHeuerHL960, Panneau.EnumMode.TagHeuerHL980
 
                 tsModeTemps.Visible = False
                 numModeCompteTour.Visible = False

@@ -447,7 +447,7 @@ Public Class Panneau
     ''' </summary>
     Public Sub AfficherMode()
         FermerConnexion()
-        If Mode = 1 OrElse Mode = 2 Then
+        If Mode = EnumMode.TempsEcoule OrElse Mode = EnumMode.TempsRestant Then
             DemarrerMinuterie()
         Else
             ArreterMinuterie()
@@ -460,7 +460,7 @@ Public Class Panneau
             InitialiserPoliceCaracteresMode()
             Dessiner()
         End SyncLock
-        If Mode = 0 OrElse Mode = 1 OrElse Mode = 2 Then
+        If Mode = EnumMode.HeureJour OrElse Mode = EnumMode.TempsEcoule OrElse Mode = EnumMode.TempsRestant Then
             _Timer.Start()
         End If
 
@@ -468,7 +468,7 @@ Public Class Panneau
         Try
             ' Opening happens after the panel is drawn. Any failure to open the port reaches
             ' the caller.
-            If Mode = 5 OrElse Mode = 6 Then 'Tag Heuer HL960, HL980
+            If Mode = EnumMode.TagHeuerHL960 OrElse Mode = EnumMode.TagHeuerHL980 Then
                 OuvrirConnexion(PortSerie)
             End If
         Catch ex As Exception
@@ -484,9 +484,7 @@ Public Class Panneau
         SyncLock _SyncObjet
             Dim Redemarrer As Boolean = False, Redessiner As Boolean = False
             'Mode
-            Redemarrer = False
-            Redessiner = False
-            If Mode = 0 OrElse Mode = 1 OrElse Mode = 2 Then
+            If Mode = EnumMode.HeureJour OrElse Mode = EnumMode.TempsEcoule OrElse Mode = EnumMode.TempsRestant Then
                 If VerifierChangementTexte() Then
                     Redessiner = True
                 End If
@@ -538,19 +536,19 @@ Public Class Panneau
     Private Function VerifierChangementTexte() As Boolean
         Dim T As String = ""
         Select Case Mode
-            Case 0 'Heure du jour
+            Case EnumMode.HeureJour
                 T = Date.Now.ToString("HH:mm:ss")
-            Case 1 'Temps écoulé
-                Dim Ramdom As TimeSpan = Me.TempsEcoule.Add(_StopWatch.Elapsed)
+            Case EnumMode.TempsEcoule
+                Dim TempsEcouleMinuterie As TimeSpan = Me.TempsEcoule.Add(_StopWatch.Elapsed)
                 ' Elapsed time is the stored starting value plus the time since AfficherMode
                 ' restarted the stopwatch.
-                T = Chronelec.Fonctions.Conversion.TimeSpanToString(Ramdom, "hh:mm:ss")
-            Case 2 'Temps restant
+                T = Chronelec.Fonctions.Conversion.TimeSpanToString(TempsEcouleMinuterie, "hh:mm:ss")
+            Case EnumMode.TempsRestant
                 ' For example, with 10 minutes set and 0.4 s run, 00:10:00.6 remains. That
                 ' reads 00:10:00 when fractions are dropped, so the full duration shows during
                 ' the first second and zero appears only at the end.
-                Dim Ramdon As TimeSpan = Me.TempsRestant.Add(TimeSpan.FromSeconds(1)) 'Car complément de seconde
-                Dim TempsRestantMinuterie As TimeSpan = Ramdon.Subtract(_StopWatch.Elapsed)
+                Dim TempsRestantArrondi As TimeSpan = Me.TempsRestant.Add(TimeSpan.FromSeconds(1)) 'Car complément de seconde
+                Dim TempsRestantMinuterie As TimeSpan = TempsRestantArrondi.Subtract(_StopWatch.Elapsed)
 
                 ' Once the stopwatch is stopped, the result stays negative and clamps to zero
                 ' every tick. The text no longer changes, so nothing is redrawn.
@@ -559,7 +557,7 @@ Public Class Panneau
                     ArreterMinuterie()
                 End If
                 T = Chronelec.Fonctions.Conversion.TimeSpanToString(TempsRestantMinuterie, "hh:mm:ss")
-            Case 3 'Compte tour
+            Case EnumMode.CompteTour
                 T = CompteTour.ToString
         End Select
 
@@ -603,12 +601,12 @@ Public Class Panneau
         If _Message IsNot Nothing Then
             ' Falls back to the mode font when no message font exists yet, which happens when
             ' Initialiser runs with a message already set.
-            Dim TaillePource As SizeF = _Graphic.MeasureString(_Message.Texte, If(_FontMessage, _FontMode))
+            Dim TailleTexte As SizeF = _Graphic.MeasureString(_Message.Texte, If(_FontMessage, _FontMode))
 
             _CoordonneesMessageDebut.X = EmplacementMessages.Right
             ' The end position is one text width left of the zone, so the text leaves the zone
             ' completely before it wraps.
-            _CoordonneesMessageFin.X = CInt(EmplacementMessages.Left - TaillePource.Width)
+            _CoordonneesMessageFin.X = CInt(EmplacementMessages.Left - TailleTexte.Width)
             _CoordonneesMessageDebut.Y = EmplacementMessages.Top
             _CoordonneesMessageFin.Y = EmplacementMessages.Top
 
@@ -807,18 +805,18 @@ Public Class Panneau
                 ' bytes earlier for the HL980. An LF without a start byte at that distance is
                 ' ignored.
                 If Octets(i) = FIN_TRAME_TAG_HEUER Then
-                    If Mode = 5 Then
+                    If Mode = EnumMode.TagHeuerHL960 Then
                         DebutOctet = i - 16
                     Else
                         DebutOctet = i - 11
                     End If
                     If DebutOctet >= 0 Then
                         If Octets(DebutOctet) = DEBUT_TRAME_TAG_HEUER Then
-                            If Mode = 5 Then
+                            If Mode = EnumMode.TagHeuerHL960 Then
                                 If Octets(DebutOctet + 2) = 49 Then
                                     ' Takes six characters from offset 8 of the frame, with
                                     ' spaces turned into zeros.
-                                    Texte = CType(Me._SerialPort, SerialPort).Encoding.GetString(Octets, DebutOctet + 8, 6).Replace(" "c, "0"c)
+                                    Texte = _SerialPort.Encoding.GetString(Octets, DebutOctet + 8, 6).Replace(" "c, "0"c)
                                     If Texte.Length = 6 Then 'H
                                         Texte = Texte.Substring(0, 2) & ":" & Texte.Substring(2, 2) & ":" & Texte.Substring(4, 2)
                                     ElseIf Texte.Length = 5 Then 'M
@@ -835,7 +833,7 @@ Public Class Panneau
                                 End If
                             Else 'HL980
                                 If Octets(DebutOctet + 1) = 49 Then
-                                    _Texte = CType(Me._SerialPort, SerialPort).Encoding.GetString(Octets, DebutOctet + 3, 8)
+                                    _Texte = _SerialPort.Encoding.GetString(Octets, DebutOctet + 3, 8)
                                     PanneauEnCoursAffichage = True
                                 End If
                             End If
