@@ -107,7 +107,7 @@ Public Class FormMain
         ' The chosen language is saved at once, not only when the form closes.
         Parametres.Langue = tsmi.Tag.ToString
         ChangerLangue()
-        Lightsmanagement.Parametres.Ecrire(Parametres)
+        LightsManagement.Parametres.Ecrire(Parametres)
     End Sub
 
 #End Region
@@ -123,7 +123,7 @@ Public Class FormMain
         Me.DoubleBuffered = True
 
         'Lecture des paramètres
-        Parametres = Lightsmanagement.Parametres.Lire
+        Parametres = LightsManagement.Parametres.Lire
 
         'Feu général du palonier 
         ControleFeuGeneral = New ControleFeu
@@ -259,7 +259,7 @@ Public Class FormMain
     Private Sub EcrireParametres()
         Parametres.CoordonneesFeuGeneral = ControleFeuGeneral.Location
         ReconstruireListeFeux()
-        Lightsmanagement.Parametres.Ecrire(Parametres)
+        LightsManagement.Parametres.Ecrire(Parametres)
     End Sub
 
     Private Sub ReconstruireListeFeux()
@@ -625,17 +625,17 @@ Public Class FormMain
             End If
         End If
 
-        ' The configuration arrays are read at indexes 0 to 10, so each needs at least 11 entries.
-        ' Indexes 2 and 8 are not read here.
-        MonControleFeu.AfficherFeuNoir = Config(0)
-        MonControleFeu.AfficherFeuVert = Config(5)
-        MonControleFeu.AfficherFeuJauneFixe = Config(3)
-        MonControleFeu.AfficherFeuSafetyCar = Config(4)
-        MonControleFeu.AfficherFeuRouge = Config(1)
-        MonControleFeu.AfficherFeuDamier = Config(10)
-        MonControleFeu.AfficherFeuBleu = Config(6)
-        MonControleFeu.AfficherFeuChangementAdherence = Config(9)
-        MonControleFeu.AfficherFeuBlancPluie = Config(7)
+        ' The configuration arrays are indexed by colour command, 0 to 10, so each needs at least 11
+        ' entries. JauneFixe and DemandeEtat are not read here.
+        MonControleFeu.AfficherFeuNoir = Config(EnumCouleurFeu.Noir)
+        MonControleFeu.AfficherFeuVert = Config(EnumCouleurFeu.Vert)
+        MonControleFeu.AfficherFeuJauneFixe = Config(EnumCouleurFeu.Jaune)
+        MonControleFeu.AfficherFeuSafetyCar = Config(EnumCouleurFeu.SafetyCar)
+        MonControleFeu.AfficherFeuRouge = Config(EnumCouleurFeu.Rouge)
+        MonControleFeu.AfficherFeuDamier = Config(EnumCouleurFeu.Damier)
+        MonControleFeu.AfficherFeuBleu = Config(EnumCouleurFeu.Bleu)
+        MonControleFeu.AfficherFeuChangementAdherence = Config(EnumCouleurFeu.ChangementAdherence)
+        MonControleFeu.AfficherFeuBlancPluie = Config(EnumCouleurFeu.BlancPluie)
 
         If MonControleFeu Is ControleFeuGeneral Then
             MonControleFeu.CouleurFondFeu = COULEUR_FOND_GENERAL
@@ -688,9 +688,9 @@ Public Class FormMain
                 Panneau.FeuGeneral(ControleFeuClique.CouleurFeu)
 
                 For i = 0 To ControlesFeux.Count - 1
-                    ' Pit-lane lights follow the general light only when the colour value is 0 or
-                    ' red; track lights follow it for every colour.
-                    If Not ControlesFeux(i).Stand OrElse CByte(ControleFeuClique.CouleurFeu) = 0 OrElse ControleFeuClique.CouleurFeu = ControleFeu.EnumCouleurFeu.Rouge Then 'Seulement si piste
+                    ' Pit-lane lights follow the general light only when it is black or red; track
+                    ' lights follow it for every colour.
+                    If Not ControlesFeux(i).Stand OrElse ControleFeuClique.CouleurFeu = ControleFeu.EnumCouleurFeu.Noir OrElse ControleFeuClique.CouleurFeu = ControleFeu.EnumCouleurFeu.Rouge Then 'Seulement si piste
                         ControlesFeux(i).CouleurFeu = ControleFeuClique.CouleurFeu
                         ControlesFeux(i).Clignotement = False
                         ControlesFeux(i).CouleurFondTexte = COULEUR_FOND_NO_ACK

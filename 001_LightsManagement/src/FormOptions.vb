@@ -29,12 +29,11 @@ Public Class FormOptions
     lblImageFond.Text = My.Resources.lang.SelectionnerImageFond
     lblModeImage.Text = My.Resources.lang.ModeImage & " :"
     ListeItem.Clear
-    ' Ids are the stored ModeImage values and are deliberately out of display order; reorder the
-    ' lines, never renumber the Ids.
-    ListeItem.Add(New Controles.IntItem(0, My.Resources.lang.Normal))
-    ListeItem.Add(New Controles.IntItem(3, My.Resources.lang.Centrer))
-    ListeItem.Add(New Controles.IntItem(1, My.Resources.lang.Etirer))
-    ListeItem.Add(New Controles.IntItem(4, My.Resources.lang.Zoom))
+    ' Ids are the stored ModeImage values and are deliberately out of display order.
+    ListeItem.Add(New Controles.IntItem(PictureBoxSizeMode.Normal, My.Resources.lang.Normal))
+    ListeItem.Add(New Controles.IntItem(PictureBoxSizeMode.CenterImage, My.Resources.lang.Centrer))
+    ListeItem.Add(New Controles.IntItem(PictureBoxSizeMode.StretchImage, My.Resources.lang.Etirer))
+    ListeItem.Add(New Controles.IntItem(PictureBoxSizeMode.Zoom, My.Resources.lang.Zoom))
     cbModeImage.ValueMember = "Id"
     cbModeImage.DisplayMember = "Valeur"
     cbModeImage.DataSource = ListeItem.ToArray()
@@ -52,16 +51,16 @@ Public Class FormOptions
     cbFeu.DataSource = ListeItem.ToArray()
     '
     ListeItem.Clear
-    ' Each Id indexes the configuration arrays, so it must stay between 0 and 10.
-    ListeItem.Add(New Controles.IntItem(0, My.Resources.lang.Noir))
-    ListeItem.Add(New Controles.IntItem(5, My.Resources.lang.Vert))
-    ListeItem.Add(New Controles.IntItem(3, My.Resources.lang.Jaune))
-    ListeItem.Add(New Controles.IntItem(4, My.Resources.lang.SafetyCar))
-    ListeItem.Add(New Controles.IntItem(1, My.Resources.lang.Rouge))
-    ListeItem.Add(New Controles.IntItem(10, My.Resources.lang.Damier))
-    ListeItem.Add(New Controles.IntItem(6, My.Resources.lang.Bleu))
-    ListeItem.Add(New Controles.IntItem(9, My.Resources.lang.ChangementAdherence))
-    ListeItem.Add(New Controles.IntItem(7, My.Resources.lang.Pluie))
+    ' Each Id is a colour command and indexes the configuration arrays.
+    ListeItem.Add(New Controles.IntItem(ControleFeu.EnumCouleurFeu.Noir, My.Resources.lang.Noir))
+    ListeItem.Add(New Controles.IntItem(ControleFeu.EnumCouleurFeu.Vert, My.Resources.lang.Vert))
+    ListeItem.Add(New Controles.IntItem(ControleFeu.EnumCouleurFeu.Jaune, My.Resources.lang.Jaune))
+    ListeItem.Add(New Controles.IntItem(ControleFeu.EnumCouleurFeu.SafetyCar, My.Resources.lang.SafetyCar))
+    ListeItem.Add(New Controles.IntItem(ControleFeu.EnumCouleurFeu.Rouge, My.Resources.lang.Rouge))
+    ListeItem.Add(New Controles.IntItem(ControleFeu.EnumCouleurFeu.Damier, My.Resources.lang.Damier))
+    ListeItem.Add(New Controles.IntItem(ControleFeu.EnumCouleurFeu.Bleu, My.Resources.lang.Bleu))
+    ListeItem.Add(New Controles.IntItem(ControleFeu.EnumCouleurFeu.ChangementAdherence, My.Resources.lang.ChangementAdherence))
+    ListeItem.Add(New Controles.IntItem(ControleFeu.EnumCouleurFeu.BlancPluie, My.Resources.lang.Pluie))
     lbFeu.ValueMember = "Id"
     lbFeu.DisplayMember = "Valeur"
     lbFeu.DataSource = ListeItem.ToArray()

@@ -41,27 +41,27 @@ Public Class Parametres
         ModeImage = PictureBoxSizeMode.CenterImage
         ' Only the command numbers listed here start enabled. Every other entry stays False until
         ' changed.
-        ConfigurationFeuGeneral(0) = True                                               ' Feu éteint
-        ConfigurationFeuGeneral(5) = True                                               ' Feu jaune
-        ConfigurationFeuGeneral(3) = True                                               ' Feu vert
-        ConfigurationFeuGeneral(4) = True                                               ' Feu blanc
-        ConfigurationFeuGeneral(1) = True                                               ' Feu rouge
-        ConfigurationFeuGeneral(10) = True                                              ' Feu clignotant
-        ConfigurationFeuGeneral(9) = True                                               ' Feu clignotant
-        ConfigurationFeuGeneral(7) = True                                               ' Feu clignotant
+        ConfigurationFeuGeneral(ControleFeu.EnumCouleurFeu.Noir) = True
+        ConfigurationFeuGeneral(ControleFeu.EnumCouleurFeu.Vert) = True
+        ConfigurationFeuGeneral(ControleFeu.EnumCouleurFeu.Jaune) = True
+        ConfigurationFeuGeneral(ControleFeu.EnumCouleurFeu.SafetyCar) = True
+        ConfigurationFeuGeneral(ControleFeu.EnumCouleurFeu.Rouge) = True
+        ConfigurationFeuGeneral(ControleFeu.EnumCouleurFeu.Damier) = True
+        ConfigurationFeuGeneral(ControleFeu.EnumCouleurFeu.ChangementAdherence) = True
+        ConfigurationFeuGeneral(ControleFeu.EnumCouleurFeu.BlancPluie) = True
 
-        ConfigurationFeuxPiste(0) = True                                                ' Aucune commande
-        ConfigurationFeuxPiste(5) = True                                                ' Eteindre feux jaunes
-        ConfigurationFeuxPiste(3) = True                                                ' Feux verts
-        ConfigurationFeuxPiste(6) = True                                                ' Feux échangés
-        ConfigurationFeuxPiste(9) = True                                                ' Barrières fermées
-        ConfigurationFeuxPiste(7) = True                                                ' Feu clignotant
+        ConfigurationFeuxPiste(ControleFeu.EnumCouleurFeu.Noir) = True
+        ConfigurationFeuxPiste(ControleFeu.EnumCouleurFeu.Vert) = True
+        ConfigurationFeuxPiste(ControleFeu.EnumCouleurFeu.Jaune) = True
+        ConfigurationFeuxPiste(ControleFeu.EnumCouleurFeu.Bleu) = True
+        ConfigurationFeuxPiste(ControleFeu.EnumCouleurFeu.ChangementAdherence) = True
+        ConfigurationFeuxPiste(ControleFeu.EnumCouleurFeu.BlancPluie) = True
 
         ' feux pour le stand
-        ConfigurationFeuxStand(0) = True                                                ' Aucune commande
-        ConfigurationFeuxStand(5) = True                                                ' Eteindre feux jaunes
-        ConfigurationFeuxStand(1) = True                                                ' Feux rouges
-        ConfigurationFeuxStand(6) = True                                                ' Feux échangés
+        ConfigurationFeuxStand(ControleFeu.EnumCouleurFeu.Noir) = True
+        ConfigurationFeuxStand(ControleFeu.EnumCouleurFeu.Vert) = True
+        ConfigurationFeuxStand(ControleFeu.EnumCouleurFeu.Rouge) = True
+        ConfigurationFeuxStand(ControleFeu.EnumCouleurFeu.Bleu) = True
 
         ' Définition de la langue de travail
         Dim Langues() As String
