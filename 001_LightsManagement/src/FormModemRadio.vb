@@ -1,5 +1,3 @@
-Imports Syvivex.Donnees.Parametrage.Serialisation
-
 Public Class FormModemRadio
     Public Sub New()
         InitializeComponent()

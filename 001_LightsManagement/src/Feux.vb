@@ -1,5 +1,3 @@
-Imports LightsManagement.Feu
-Imports LightsManagement.Feux
 'Classes de types Binary Serializable
 
 <Serializable()> Public Class Feux
