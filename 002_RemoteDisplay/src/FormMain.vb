@@ -9,7 +9,7 @@ Public Class FormMain
 #Region "Variables globale"
     Public MesParametres As Parametres
     ''' <summary>
-    ''' Holds the ImageEnum value of the image being edited, used as an index into MesImages.
+    ''' Holds the EnumImageDuree value of the image being edited, used as an index into MesImages.
     ''' </summary>
     Private _ImageSelectionner As Integer
     Private _ImageList As ImageList
@@ -182,7 +182,7 @@ Public Class FormMain
                 numDureeAffichage.Value = .Valeur
                 'Image accueil cache la valeur de la durée d'affichage
                 Select Case _ImageSelectionner
-                    Case 6
+                    Case ImagesDurees.EnumImageDuree.ImageAccueil
                         lblDureeAffichage.Visible = False
                         numDureeAffichage.Visible = False
                         lblDureeAffichageUnite.Visible = False
@@ -415,8 +415,8 @@ Public Class FormMain
         ' The edits are saved into the slot being left before _ImageSelectionner changes.
         ' Reversing these two lines would save them into the newly selected image.
         EcrireParametreImage()
-        ' The selected value is the ImageEnum Id, used directly as an index into MesImages. Every
-        ' enum value listed in the combo must therefore be a valid index there.
+        ' The selected value is the EnumImageDuree Id, used directly as an index into MesImages.
+        ' Every enum value listed in the combo must therefore be a valid index there.
         _ImageSelectionner = cbSelectionnerImage.SelectedValue
         LireParametreImage()
     End Sub
@@ -440,8 +440,8 @@ Public Class FormMain
         Dim MonMsgAffichage As String = ""
         EcrireParametres()
 
-        ' Covers indices 0 to 9, matching NOMBRE_ECRAN and the size of _frmTV.
-        For i = 0 To 9
+        ' One pass per slot of _frmTV.
+        For i = 0 To NOMBRE_ECRAN - 1
             If MesParametres.Activer(i) Then
                 ' Screen index i is shown on Screen.AllScreens(i). With two monitors, an enabled
                 ' screen 3 gets its window closed and is listed in the error message.

@@ -67,9 +67,9 @@
     Public DureeDernierMessage As Integer = 0
     Public ClignotementDernierMessage As Boolean = False
     ''' <summary>
-    ''' Holds an EnumAlignementMessage value as an Integer; 3 is CentreClassement.
+    ''' Holds an EnumAlignementMessage value as an Integer.
     ''' </summary>
-    Public AlignementMessage As Integer = 3
+    Public AlignementMessage As Integer = EnumAlignementMessage.CentreClassement
     Public Messages As String = Nothing     'Message 1 2 3 séparé par des vigules
     Public MessagesPages As String = Nothing   'Message page 1 2 3 séparé par des vigules
     ''' <summary>
@@ -161,7 +161,7 @@ End Class
     Sub InitialisationElementGrille()
 
         'Couleurs par défaut
-        Dim ArrierePlan() As Integer = {Drawing.Color.Transparent.ToArgb, Drawing.Color.Yellow.ToArgb, Drawing.Color.Lime.ToArgb, _
+        Dim PremierPlan() As Integer = {Drawing.Color.Transparent.ToArgb, Drawing.Color.Yellow.ToArgb, Drawing.Color.Lime.ToArgb, _
                                         Drawing.Color.Red.ToArgb, Drawing.Color.White.ToArgb, Drawing.Color.White.ToArgb, _
                                         Drawing.Color.White.ToArgb, Drawing.Color.White.ToArgb, Drawing.Color.Transparent.ToArgb, _
                                         Drawing.Color.White.ToArgb, Drawing.Color.Black.ToArgb, Drawing.Color.Transparent.ToArgb, _
@@ -170,10 +170,10 @@ End Class
                                         Drawing.Color.White.ToArgb, Drawing.Color.White.ToArgb, Drawing.Color.White.ToArgb, Drawing.Color.White.ToArgb, _
                                         Drawing.Color.White.ToArgb, Drawing.Color.White.ToArgb, Drawing.Color.White.ToArgb, Drawing.Color.Black.ToArgb, Drawing.Color.Yellow.ToArgb, _
                                         Drawing.Color.Blue.ToArgb, Drawing.Color.Yellow.ToArgb}
-        ' The first array gives each element's foreground (PremierPlan) and this one its
-        ' background, both indexed by EnumElementsGrille value. Each needs exactly one entry per
-        ' enum value, 31 today, or the loop below goes out of range.
-        Dim CouleurPlan() As Integer = {Drawing.Color.Black.ToArgb, Drawing.Color.Transparent.ToArgb, Drawing.Color.Transparent.ToArgb, _
+        ' PremierPlan gives each element's foreground and ArrierePlan its background, both indexed
+        ' by EnumElementsGrille value. Each needs exactly one entry per enum value, 31 today, or
+        ' the loop below goes out of range.
+        Dim ArrierePlan() As Integer = {Drawing.Color.Black.ToArgb, Drawing.Color.Transparent.ToArgb, Drawing.Color.Transparent.ToArgb, _
                                         Drawing.Color.Transparent.ToArgb, Drawing.Color.Transparent.ToArgb, Drawing.Color.Blue.ToArgb, _
                                         Drawing.Color.Black.ToArgb, Drawing.Color.Black.ToArgb, Drawing.Color.Blue.ToArgb, Drawing.Color.Blue.ToArgb, _
                                         Drawing.Color.White.ToArgb, Drawing.Color.Black.ToArgb, Drawing.Color.Transparent.ToArgb, _
@@ -187,7 +187,7 @@ End Class
         ' Only the missing entries are appended: elements already in the list, such as a saved
         ' configuration, keep their fonts and colours. A list longer than the enum is left as is.
         For Index As Integer = ListeElementsGrille.Count To NbElement - 1
-            ListeElementsGrille.Add(New ElementGrille(ArrierePlan(Index), CouleurPlan(Index)))
+            ListeElementsGrille.Add(New ElementGrille(PremierPlan(Index), ArrierePlan(Index)))
         Next
 
     End Sub
