@@ -338,7 +338,7 @@ Public Class ControleFeu
     Private _Deplacement As Boolean
     Private _CliqueDeplacement As Point
 
-    Private Sub lblAdresseFeu_MouseDown(sender As Object, e As MouseEventArgs) Handles lblTexte.MouseDown
+    Private Sub lblTexte_MouseDown(sender As Object, e As MouseEventArgs) Handles lblTexte.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
             _Deplacement = True
             ' Stores where the label was grabbed, in label coordinates, so the panel moves without
@@ -347,7 +347,7 @@ Public Class ControleFeu
         End If
     End Sub
 
-    Private Sub lblAdresseFeu_MouseMove(sender As Object, e As MouseEventArgs) Handles lblTexte.MouseMove
+    Private Sub lblTexte_MouseMove(sender As Object, e As MouseEventArgs) Handles lblTexte.MouseMove
         If _Deplacement Then
             ' The grab offset is subtracted in label coordinates before converting to form
             ' coordinates. The label is docked at the top of the control, so this point is the
@@ -373,7 +373,7 @@ Public Class ControleFeu
         End If
     End Sub
 
-    Private Sub lblAdresseFeu_MouseUp(sender As Object, e As MouseEventArgs) Handles lblTexte.MouseUp
+    Private Sub lblTexte_MouseUp(sender As Object, e As MouseEventArgs) Handles lblTexte.MouseUp
         ' Ends dragging on release of any mouse button.
         _Deplacement = False
     End Sub

@@ -131,7 +131,7 @@ Public Class FormMain
 
 
 #Region "Fermeture du formulaire"
-    Private Sub FormParametres_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FormMain_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' Only a user close asks for confirmation. Other close reasons go straight to saving.
         If e.CloseReason = CloseReason.UserClosing Then
             If MessageBox.Show(My.Resources.lang.QuitterLogiciel, My.Resources.lang.Question, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
