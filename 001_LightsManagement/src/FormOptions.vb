@@ -255,11 +255,7 @@ Public Class FormOptions
         Dim I As Integer = 0
         '
         If e.FormattedValue IsNot Nothing Then
-          ' TryParse leaves 0 on failure, so "abc" becomes 0, as do "-3" and "300" below.
-          Integer.TryParse(e.FormattedValue.ToString(), I)
-          If I < 0 OrElse I > Byte.MaxValue Then
-            I = 0
-          End If
+          I = LireAdresse(e.FormattedValue.ToString())
         End If
         '
         dgvNumeroFeux.EditingControl.Text = I.ToString()
@@ -279,12 +275,20 @@ Public Class FormOptions
   End Sub
 
   Private Sub dgvNumeroFeux_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvNumeroFeux.CellEndEdit
-    Dim I As Integer = 0
     With dgvNumeroFeux.Rows(e.RowIndex).Cells(e.ColumnIndex)
-      Integer.TryParse(CStr(.Value), I)
-      .Value = If(I < 0 OrElse I > Byte.MaxValue, 0, I)
+      .Value = LireAdresse(CStr(.Value))
     End With
   End Sub
+
+  ''' <summary>
+  ''' The grid's rule for an address typed: TryParse leaves 0 on failure, so "abc" becomes 0, and
+  ''' so do "-3" and "300", which a Byte cannot hold.
+  ''' </summary>
+  Private Shared Function LireAdresse(Texte As String) As Integer
+    Dim I As Integer = 0
+    Integer.TryParse(Texte, I)
+    Return If(I < 0 OrElse I > Byte.MaxValue, 0, I)
+  End Function
   
   Private Sub dgvNumeroFeux_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvNumeroFeux.RowValidating
     '
