@@ -81,6 +81,14 @@ Public Module Ecran
         _Reponses.Clear()
     End Sub
 
+    ''' <summary>Disposes every window still open, then lets their messages pass.</summary>
+    Public Sub FermerFenetresRestantes()
+        For Each Restante As Form In Application.OpenForms.Cast(Of Form).ToList
+            Restante.Dispose()
+        Next
+        Pomper(50)
+    End Sub
+
     ''' <summary>Every control of a window, its children included.</summary>
     Public Function Controles(Parent As Control) As IEnumerable(Of Control)
         Return Parent.Controls.Cast(Of Control).SelectMany(Function(C) {C}.Concat(Controles(C)))

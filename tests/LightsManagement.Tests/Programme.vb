@@ -31,9 +31,6 @@ Public MustInherit Class Programme
         AnnulerReponses()
         If _Ouverte IsNot Nothing AndAlso Not _Ouverte.IsDisposed Then _Ouverte.Close()
         _Ouverte = Nothing
-        For Each Restante As Form In Application.OpenForms.Cast(Of Form).ToList
-            Restante.Dispose()
-        Next
-        Pomper(50)
+        FermerFenetresRestantes()
     End Sub
 End Class

@@ -39,9 +39,6 @@ Public MustInherit Class Programme
         End If
         AnnulerReponses()
         _Ouverte = Nothing
-        For Each Restante As Form In Application.OpenForms.Cast(Of Form).ToList
-            Restante.Dispose()
-        Next
-        Pomper(50)
+        FermerFenetresRestantes()
     End Sub
 End Class
